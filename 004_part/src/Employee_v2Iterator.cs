@@ -1,0 +1,27 @@
+using GalraVio.Adapter.BdeImpl;
+using GalraVio.Adapter.BdeImpl.Util;
+
+/// <summary>
+/// Walks employee records; _createBde supplies the typed instance for each element.
+/// </summary>
+public class Employee_v2Iterator : BdeIterator
+{
+    public Employee_v2Iterator() : base()
+    {
+    }
+
+    /// <summary>
+    /// Hides the base NextElement so callers get the typed record without casting.
+    /// </summary>
+    public new Employee_v2 NextElement()
+    {
+        return (Employee_v2)_nextElement();
+    }
+
+    protected override BusinessDataEntity _createBde()
+    {
+    
+        return new Employee_v2();
+    }
+
+}

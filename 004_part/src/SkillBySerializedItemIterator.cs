@@ -1,0 +1,28 @@
+using GalraVio.Adapter.BdeImpl;
+using GalraVio.Adapter.BdeImpl.Util;
+
+/// <summary>
+/// Walks the serialized-item group records linked to a skill; the base class supplies each element
+/// through _createBde.
+/// </summary>
+public class SkillBySerializedItemIterator : BdeIterator
+{
+    public SkillBySerializedItemIterator() : base()
+    {
+    }
+
+    /// <summary>
+    /// Hides the base NextElement so callers get the typed record without casting.
+    /// </summary>
+    public new SkillBySerializedItem NextElement()
+    {
+        return (SkillBySerializedItem)_nextElement();
+    }
+
+    protected override BusinessDataEntity _createBde()
+    {
+    
+        return new SkillBySerializedItem();
+    }
+
+}

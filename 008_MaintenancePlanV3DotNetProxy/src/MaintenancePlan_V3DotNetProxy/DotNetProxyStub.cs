@@ -1,0 +1,10 @@
+using MaintenancePlan_V3DotNetProxy;
+
+namespace MaintenancePlan_V3DotNetProxy {
+    /// <summary>
+    /// Holds no state or behaviour, it only defines a public type in this namespace.
+    /// </summary>
+    public class DotNetProxyStub {         
+	public DotNetProxyStub () {}   
+    }
+}
