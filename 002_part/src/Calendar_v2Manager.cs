@@ -1,5 +1,4 @@
 using System.Collections.Generic;
-using GalraVio.Adapter.NoSoap;
 using GalraVio.Adapter.BdeImpl;
 using GalraVio.Adapter.Bde;
 

@@ -1,5 +1,4 @@
 using System;
-using GalraVio.Adapter.NoSoap;
 using GalraVio.Adapter.Bde;
 using GalraVio.Adapter.BdeImpl;
 

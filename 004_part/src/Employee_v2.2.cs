@@ -1,5 +1,4 @@
 using System;
-using GalraVio.Adapter.BdeImpl.ImplClass;
 using GalraVio.Adapter.BdeImpl;
 
 /// <summary>

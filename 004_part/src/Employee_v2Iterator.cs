@@ -1,5 +1,4 @@
 using GalraVio.Adapter.BdeImpl;
-using GalraVio.Adapter.BdeImpl.Util;
 
 /// <summary>
 /// Walks employee records; _createBde supplies the typed instance for each element.

@@ -1,6 +1,5 @@
 using System;
 using GalraVio.Adapter.BdeImpl;
-using GalraVio.Adapter.BdeImpl.Util;
 
 public class Skill : BusinessDataEntity
 {

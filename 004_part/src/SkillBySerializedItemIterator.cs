@@ -1,5 +1,4 @@
 using GalraVio.Adapter.BdeImpl;
-using GalraVio.Adapter.BdeImpl.Util;
 
 /// <summary>
 /// Walks the serialized-item group records linked to a skill; the base class supplies each element

@@ -37,17 +37,17 @@ public class InitialServiceSetup_V2Manager : GalraVio.Adapter.BdeImpl.BdeManager
     /// </summary>
     public void SubscribeEvent(IPublishControl publishControl)
     {
-        _specific(publishControl, "SubscribeEvent");
+        _specific((BusinessDataEntity)publishControl, "SubscribeEvent");
     }
 
     public void UnSubscribeEvent(IPublishControl publishControl)
     {
-        _specific(publishControl, "UnSubscribeEvent");
+        _specific((BusinessDataEntity)publishControl, "UnSubscribeEvent");
     }
 
     public void SubscribeList(IPublishControl publishControl)
     {
-        _specific(publishControl, "SubscribeList");
+        _specific((BusinessDataEntity)publishControl, "SubscribeList");
     }
 
 

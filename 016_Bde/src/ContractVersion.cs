@@ -1,4 +1,5 @@
 using System;
+using GalraVio.Adapter.Bde;
 using GalraVio.Adapter.BdeImpl;
 
 /** \file

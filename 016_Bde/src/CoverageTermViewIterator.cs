@@ -1,3 +1,4 @@
+using GalraVio.Adapter.Bde;
 using GalraVio.Adapter.BdeImpl;
 
 /** \file
