@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 Module ModMergeAndSplit
 
-    Private Declare Function GetPrivateProfileSection Lib "kernel32" Alias "GetPrivateProfileSectionA" (ByVal lpAppName As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 	
 	'*************************************************************************************************
 	'* Function:    ExecuteMergeAndSplit
@@ -44,7 +43,7 @@ ErrHandler:
             'Return values in ""IF Application Name;DSN;UID;PW;Server Mode""
             If CDbl(.GetAttributeValueFromSSS(sApp, "ldbp")) = 2 Then
                 'for Oracle TNSName is fetched, because it is written to Init file. Refer frmSetCnxn
-                sDSN = frmConfigurationSelector.getTNSName(sDSN, sUserID, sPassWd)
+                sDSN = frmConfigurationSelector.getTNSName(.GetAttributeValueFromSSS(sApp, "dsn"), sUserID, sPassWd)
             Else
                 sDSN = .GetAttributeValueFromSSS(sApp, "dsn")
             End If
@@ -105,7 +104,7 @@ ErrHandler:
         Dim s As Object
 
         executeConsole = False
-        argstring = " /F " & strFile & "/C " & sApp
+        argstring = " /F " & strFile & " /C " & sApp
 
         s = Shell("iBSrvSyn.exe " & argstring, AppWinStyle.NormalFocus)
         executeConsole = 1

@@ -535,21 +535,21 @@ ErrorHandler:
         For iItemcount = 0 To LVConfig.Items.Count - 1
             If LVConfig.Items(iItemcount).Selected Then
                 '--Verify the data to make sure that it is BSS data and then we gather that information to pass on to the batch file
-                If argsArray(iItemcount).iProductID = "4010" Then
+                If argsArray(iItemcount + 1).iProductID = "4010" Then
                     '--skip this... validate for BSS data only not SSA data
                 Else
                     '--Check whether we need the DSN or Connect string
-                    If argsArray(iItemcount).iDBtype = 2 Then
-                        sDSN = getTNSName(argsArray(iItemcount).sDsn, argsArray(iItemcount).sUser, argsArray(iItemcount).sPwd)
+                    If argsArray(iItemcount + 1).iDBtype = 2 Then
+                        sDSN = getTNSName(argsArray(iItemcount + 1).sDsn, argsArray(iItemcount + 1).sUser, argsArray(iItemcount + 1).sPwd)
                     Else
-                        sDSN = argsArray(iItemcount).sDsn
+                        sDSN = argsArray(iItemcount + 1).sDsn
                     End If
 
-                    If Not IsLNApplication(sDSN, argsArray(iItemcount).sUser, argsArray(iItemcount).sPwd) Then
+                    If Not IsLNApplication(sDSN, argsArray(iItemcount + 1).sUser, argsArray(iItemcount + 1).sPwd) Then
                         Exit Sub
                     End If
 
-                    sJavaServerargs = sJavaServerargs & """" & CStr(argsArray(iItemcount).iProductID) & ";" & sDSN & ";" & argsArray(iItemcount).sUser & ";" & argsArray(iItemcount).sPwd & ";" & CStr(argsArray(iItemcount).iDBtype) & """ "
+                    sJavaServerargs = sJavaServerargs & """" & CStr(argsArray(iItemcount + 1).iProductID) & ";" & sDSN & ";" & argsArray(iItemcount + 1).sUser & ";" & argsArray(iItemcount + 1).sPwd & ";" & CStr(argsArray(iItemcount + 1).iDBtype) & """ "
                 End If
             End If
         Next iItemcount
@@ -752,6 +752,8 @@ ErrorHandler:
         cn.Open()
         '----make a DB connection and verify that we can work on the BSS db
         '--we use the provided username, password and DSN to connect to the db
+        getTNSName = cn.DataSource
+        cn.Close()
         Exit Function
 
 generice_errhandler:
@@ -781,6 +783,7 @@ generice_errhandler:
         '--Construct connect string
         sSysteminfo = "DSN=" & sDSNname & ";" & "UID=" & sUsername & ";" & "PWD=" & sPassword & ";"
         Dim cn As OdbcConnection = New OdbcConnection(sSysteminfo)
+        cn.Open()
         '----make a DB connection and verify that we can work on the BSS db
         '--we use the provided username, password and DSN to connect to the db
 
@@ -792,7 +795,7 @@ generice_errhandler:
         dCmd.CommandText = sCommand
         Dim dr As OdbcDataReader
         dr = dCmd.ExecuteReader
-        If dr.HasRows Then
+        If dr.Read() Then
             iBackendVersion = dr.Item("backendversion")
         End If
         ' Only backend version 6 counts. A table with no rows leaves 0 and gives False.

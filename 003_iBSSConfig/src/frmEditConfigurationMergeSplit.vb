@@ -6,10 +6,6 @@ Friend Class frmEditConfigurationMergeSplit
 	Inherits System.Windows.Forms.Form
 	Dim intflg As Short
 	
-    Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-
-    Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-
     Private Sub bCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bCancel.Click
         Me.Close()
         Me.Dispose()
@@ -51,7 +47,7 @@ Friend Class frmEditConfigurationMergeSplit
         If txtwebdirectory.Text.Length > 0 Then
             oBrowseFolder.SelectedPath = txtwebdirectory.Text
         Else
-            oBrowseFolder.SelectedPath = System.Windows.Forms.Application.ExecutablePath
+            oBrowseFolder.SelectedPath = System.Windows.Forms.Application.StartupPath
         End If
         ' If the dialog is cancelled, SelectedPath keeps the preset value, and that value is
         ' copied into the box.
@@ -297,7 +293,7 @@ LabelHandler:
         If txtLogpath_MS.Text.Length > 0 Then
             oBrowseFolder.SelectedPath = txtLogpath_MS.Text
         Else
-            oBrowseFolder.SelectedPath = System.Windows.Forms.Application.ExecutablePath & "\Log"
+            oBrowseFolder.SelectedPath = System.Windows.Forms.Application.StartupPath & "\Log"
         End If
         oBrowseFolder.ShowDialog(Me)
         txtLogpath_MS.Text = oBrowseFolder.SelectedPath
@@ -312,7 +308,7 @@ LabelHandler:
         If txtLogpath_SS.Text.Length > 0 Then
             oBrowseFolder.SelectedPath = txtLogpath_SS.Text
         Else
-            oBrowseFolder.SelectedPath = System.Windows.Forms.Application.ExecutablePath & "\Log"
+            oBrowseFolder.SelectedPath = System.Windows.Forms.Application.StartupPath & "\Log"
         End If
         oBrowseFolder.ShowDialog(Me)
         txtLogpath_SS.Text = oBrowseFolder.SelectedPath
