@@ -125,9 +125,13 @@ namespace GalraVio.Adapter.BdeImpl
 	public class BdeMessageReference : BusinessDataEntity, GalraVio.Adapter.Bde.IBdeMessageReference
 	{
 		/// <summary>
-		/// Never assigned here, so getMetaData always hits the catch and returns null.
+		/// Row 0 names the entity; the reference accessors read no rows.
 		/// </summary>
-		string[,] s_metaData = null;
+		string[,] s_metaData = { { "BdeMessageReference" } };
+
+		public BdeMessageReference() : base("BdeMessageReference")
+		{
+		}
 
 		public virtual string GetMessageReferenceType()
 		{
@@ -165,7 +169,14 @@ namespace GalraVio.Adapter.BdeImpl
 
 	public class BdeMessageDetails : BusinessDataEntity, GalraVio.Adapter.Bde.IBdeMessageDetails
 	{
-		string[,] s_metaData = null;
+		/// <summary>
+		/// Row 1 is the component holding the message list.
+		/// </summary>
+		string[,] s_metaData = { { "BdeMessageDetails", null }, { "BdeMessage", "Comp" } };
+
+		public BdeMessageDetails() : base("BdeMessageDetails")
+		{
+		}
 
 		public virtual GalraVio.Adapter.Bde.IBdeMessageIterator GetMessages()
 		{
@@ -196,7 +207,20 @@ namespace GalraVio.Adapter.BdeImpl
 
 	public class PublishControl : BusinessDataEntity, GalraVio.Adapter.Bde.IPublishControl
 	{
-		string[,] s_metaData = null;
+		string[,] s_metaData = {
+			{ "PublishControl", null },
+			{ "maxNumberOfObjects", "int" },
+			{ "eventBatchSize", "int" },
+			{ "eventConsumer", "string" },
+			{ "destination", "string" },
+			{ "union", "boolean" },
+			{ "unionTimeout", "int" },
+			{ "alternativeSorting", "boolean" } };
+
+		public PublishControl(string eventConsumer) : base("PublishControl")
+		{
+			setEventConsumer(eventConsumer);
+		}
 
 		/// <summary>
 		/// Value slots: 1 max objects, 2 batch size, 3 event consumer, 4 destination, 5 union, 6
@@ -215,6 +239,11 @@ namespace GalraVio.Adapter.BdeImpl
 		public virtual void UnsetMaxNumberOfObjects()
 		{
 			base.unsetValue(1);
+		}
+
+		public virtual void SetAlternativeSorting()
+		{
+			base.setBoolValue(7, true);
 		}
 
 		public virtual void UnsetAlternativeSorting()
@@ -319,7 +348,7 @@ namespace GalraVio.Adapter.BdeImpl
 		}
 
 		/// <summary>
-		/// Slot 3 has no public setter; only code inside this class can write it.
+		/// Slot 3 has no public setter; the constructor writes it.
 		/// </summary>
 		private void setEventConsumer(string value)
 		{

@@ -20,6 +20,11 @@ namespace GalraVio.Adapter.BdeImpl
         {
             private CPP_BdeFilter.CPP_LogicalExpression m_impl;
 
+            public LogicalExpression(CPP_BdeFilter.CPP_LogicalExpression p_impl)
+            {
+                m_impl = p_impl;
+            }
+
             public CPP_BdeFilter.CPP_LogicalExpression getImpl()
             {
                 return m_impl;
@@ -29,6 +34,11 @@ namespace GalraVio.Adapter.BdeImpl
         public partial class ComparisonExpression : BdeFilter.Expression
         {
             private CPP_BdeFilter.CPP_ComparisonExpression m_impl;
+
+            public ComparisonExpression(CPP_BdeFilter.CPP_ComparisonExpression p_impl)
+            {
+                m_impl = p_impl;
+            }
 
             public CPP_BdeFilter.CPP_ComparisonExpression getImpl()
             {
@@ -40,6 +50,11 @@ namespace GalraVio.Adapter.BdeImpl
         {
             private CPP_BdeFilter.CPP_AttributeComparisonExpression m_impl;
 
+            public AttributeComparisonExpression(CPP_BdeFilter.CPP_AttributeComparisonExpression p_impl)
+            {
+                m_impl = p_impl;
+            }
+
             public CPP_BdeFilter.CPP_AttributeComparisonExpression getImpl()
             {
                 return m_impl;
@@ -47,17 +62,16 @@ namespace GalraVio.Adapter.BdeImpl
         }
 
         /// <summary>
-        /// These operator strings are static and are never assigned in this file, so the calls
-        /// below use whatever they hold when called.
+        /// The operator names the native filter receives.
         /// </summary>
-        private static string LIKE ;  
+        private static string LIKE = "like";
         //  comparison types ------------------------------------------------------------
-        private static string EQUAL;
-        private static string NOT_EQUAL;
-        private static string LESS;
-        private static string LESS_OR_EQUAL;
-        private static string GREATER;
-        private static string GREATER_OR_EQUAL;
+        private static string EQUAL = "equal";
+        private static string NOT_EQUAL = "notEqual";
+        private static string LESS = "less";
+        private static string LESS_OR_EQUAL = "lessOrEqual";
+        private static string GREATER = "greater";
+        private static string GREATER_OR_EQUAL = "greaterOrEqual";
     
         /// <summary>
         /// Supplied by the Toolkit. Every expression built by this filter comes from this native
@@ -68,9 +82,8 @@ namespace GalraVio.Adapter.BdeImpl
         // -------------------- helper methods --------------------
         
         private IBdeFilterExpression createLogicalExpression(string oper, IBdeFilterExpression ice1, IBdeFilterExpression ice2) {
-            // An operand that is not a LogicalExpression or ComparisonExpression, such as an
-            // AttributeComparisonExpression or null, stays null here and goes to the native call
-            // as null.
+            // An operand of no known expression type, such as null, stays null here and goes to
+            // the native call as null.
             CPP_BdeFilter.CPP_Expression exp1 = null, exp2 = null;
             IBdeFilterExpression expression = null;
     
@@ -81,11 +94,17 @@ namespace GalraVio.Adapter.BdeImpl
                     if (ice1 is BdeFilter.ComparisonExpression) {
                         exp1 = ((BdeFilter.ComparisonExpression)ice1).getImpl();
                     }
+                    if (ice1 is BdeFilter.AttributeComparisonExpression) {
+                        exp1 = ((BdeFilter.AttributeComparisonExpression)ice1).getImpl();
+                    }
                     if (ice2 is BdeFilter.LogicalExpression) {
                         exp2 = ((BdeFilter.LogicalExpression)ice2).getImpl();
                     }
                     if (ice2 is BdeFilter.ComparisonExpression) {
                         exp2 = ((BdeFilter.ComparisonExpression)ice2).getImpl();
+                    }
+                    if (ice2 is BdeFilter.AttributeComparisonExpression) {
+                        exp2 = ((BdeFilter.AttributeComparisonExpression)ice2).getImpl();
                     }
                     // oper is the lowercase "and" or "or" text passed by the public methods.
                     expression = new BdeFilter.LogicalExpression(m_impl.createLogicalExpression(oper,exp1,exp2));
@@ -140,8 +159,7 @@ namespace GalraVio.Adapter.BdeImpl
          * @throws BDEException
          */
         public virtual void SetExpression(IBdeFilterExpression expression) {
-            // Only logical and comparison expressions are mapped. Any other expression, including
-            // an attribute comparison, leaves exp null, and null is what gets set.
+            // Any other expression, such as null, leaves exp null, and null is what gets set.
             CPP_BdeFilter.CPP_Expression exp = null;
         
             if (expression is BdeFilter.LogicalExpression) {
@@ -149,6 +167,9 @@ namespace GalraVio.Adapter.BdeImpl
             }
             if (expression is BdeFilter.ComparisonExpression) {
                 exp =  ((BdeFilter.ComparisonExpression)expression).getImpl() ;
+            }
+            if (expression is BdeFilter.AttributeComparisonExpression) {
+                exp = ((BdeFilter.AttributeComparisonExpression)expression).getImpl();
             }
         
         

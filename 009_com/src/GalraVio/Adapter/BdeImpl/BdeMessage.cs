@@ -9,7 +9,22 @@ namespace GalraVio.Adapter.BdeImpl
     /// Meta rows indexed by the numbers used below: 1 code, 2 type, 3 text, 4 source, 5 corrective
     /// action, 6 help text, 7 help URI, 8 index, 9 details, 10 reference.
     /// </summary>
-    private System.String[,] s_metaData;
+    private System.String[,] s_metaData = {
+      { "BdeMessage", null },
+      { "messageCode", "string" },
+      { "messageType", "string" },
+      { "messageText", "string" },
+      { "messageSource", "string" },
+      { "messageCorrectiveAction", "string" },
+      { "messageAdditionalHelpText", "string" },
+      { "messageAdditionalHelpURI", "string" },
+      { "messageIndex", "string" },
+      { "BdeMessageDetails", "Comp" },
+      { "BdeMessageReference", "Comp" } };
+
+    public BdeMessage() : base("BdeMessage")
+    {
+    }
 
     public virtual bool HasMessageDetails()
     {

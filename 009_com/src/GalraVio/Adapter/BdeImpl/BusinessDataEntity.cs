@@ -149,6 +149,25 @@ namespace GalraVio.Adapter.BdeImpl
       return value;
     }
 
+    protected System.DateTime getDateTimeValue(int iMetaIndex)
+    {
+      System.String sValue = getStringValue(iMetaIndex);
+      System.DateTime value = new System.DateTime();
+      try
+      {
+        // setDateTimeValue labels the unconverted time with a literal Z, so it is read back without
+        // shifting it to local time.
+        value = System.DateTime.Parse(sValue, System.Globalization.CultureInfo.InvariantCulture,
+                                      System.Globalization.DateTimeStyles.AdjustToUniversal);
+      }
+      catch (System.Exception exc)
+      {
+        CPP_Logger.errorMessage("DateTime(" + sValue + ") parsing error, for meta index " + iMetaIndex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
+      }
+      return value;
+    }
+
     protected System.Single getFloatValue(int iMetaIndex)
     {
        System.String sValue = getStringValue(iMetaIndex);
@@ -282,6 +301,12 @@ namespace GalraVio.Adapter.BdeImpl
     protected void setLongValue(int iMetaIndex, System.Int64 value)
     {
       setStringValue(iMetaIndex, "" + value);
+    }
+
+    protected void setDoubleValue(int iMetaIndex, System.Double value)
+    {
+      // Invariant round-trip text, the form getDoubleValue parses.
+      setStringValue(iMetaIndex, value.ToString("R", System.Globalization.CultureInfo.InvariantCulture));
     }
 
     protected void setBigintegerValue(int iMetaIndex, System.Decimal value)

@@ -1,7 +1,7 @@
 namespace com.solralio.bdeimpl
 {
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_BdeFilter
+public partial class CPP_BdeFilter
 {
   public unsafe com.solralio.bdeimpl.generic.BdeFilterImpl* getImpl()
   {
@@ -17,7 +17,7 @@ public class CPP_BdeFilter
   /// specific native type.
   /// </summary>
   [System.Runtime.InteropServices.ComVisible(false)]
-  public class CPP_Expression
+  public partial class CPP_Expression
   {
     protected CPP_Expression()
     {}
@@ -30,7 +30,7 @@ public class CPP_BdeFilter
   } // class CPP_Expression
 
   [System.Runtime.InteropServices.ComVisible(false)]
-  public class CPP_ComparisonExpression : CPP_Expression
+  public partial class CPP_ComparisonExpression : CPP_Expression
   {
     /// <summary>
     /// Hides the base getImpl and casts m_impl, so it is only valid when the pointer really refers
@@ -43,7 +43,7 @@ public class CPP_BdeFilter
   } // class CPP_ComparisonExpression
 
   [System.Runtime.InteropServices.ComVisible(false)]
-  public class CPP_AttributeComparisonExpression : CPP_Expression
+  public partial class CPP_AttributeComparisonExpression : CPP_Expression
   {
     /// <summary>
     /// Same cast rule as the comparison expression: m_impl must point at an attribute comparison
@@ -56,7 +56,7 @@ public class CPP_BdeFilter
   } // class CPP_AttributeComparisonExpression
 
   [System.Runtime.InteropServices.ComVisible(false)]
-  public class CPP_LogicalExpression : CPP_Expression
+  public partial class CPP_LogicalExpression : CPP_Expression
   {
   } // class CPP_LogicalExpression
 } // class CPP_BdeFilter

@@ -1,7 +1,7 @@
 namespace com.solralio.bdeimpl
 {
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_BdeProxy
+public partial class CPP_BdeProxy
 {
 	/// <summary>
 	/// Returns the native proxy this wrapper holds; the pointer is handed out as is, so callers
@@ -15,14 +15,14 @@ public class CPP_BdeProxy
 } // class CPP_BdeProxy
 
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_BdeException : System.Exception
+public partial class CPP_BdeException : System.Exception
 {
     private CPP_BdeException()
 	{}
 } // class CPP_BdeException
 
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_BdeCommunicationException : System.Exception
+public partial class CPP_BdeCommunicationException : System.Exception
 {
     private CPP_BdeCommunicationException()
     {}
@@ -32,7 +32,7 @@ public class CPP_BdeCommunicationException : System.Exception
 /// Carries a native result exception; BdeResultException reads the back end message from it.
 /// </summary>
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_BdeResultException : System.Exception
+public partial class CPP_BdeResultException : System.Exception
 {
   private CPP_BdeResultException()
   {}
@@ -42,7 +42,7 @@ public class CPP_BdeResultException : System.Exception
 } // class CPP_BdeResultException
 
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_Logger
+public partial class CPP_Logger
 {
   private CPP_Logger()
   {}

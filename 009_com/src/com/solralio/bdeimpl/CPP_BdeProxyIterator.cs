@@ -4,7 +4,7 @@ namespace com.solralio.bdeimpl
 /// Holds a native iterator pointer; no accessor is defined here.
 /// </summary>
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_BdeProxyIterator
+public partial class CPP_BdeProxyIterator
 {
   private unsafe com.solralio.bdeimpl.generic.BdeProxyIterator* m_impl;
 } // class CPP_BdeProxyIterator

@@ -1,7 +1,7 @@
 namespace com.solralio.bdeimpl
 {
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_BdeProxyManager
+public partial class CPP_BdeProxyManager
 {
 	/// <summary>
 	/// Returns the native proxy manager pointer held by this wrapper.

@@ -1,7 +1,7 @@
 namespace com.solralio.bdeimpl
 {
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_BdeSelection
+public partial class CPP_BdeSelection
 {
   private CPP_BdeSelection()
   {}

@@ -1,7 +1,7 @@
 namespace com.solralio.bdeimpl
 {
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_Toolkit
+public partial class CPP_Toolkit
 {
 		/// <summary>
 		/// Returns the native toolkit pointer held by this wrapper.

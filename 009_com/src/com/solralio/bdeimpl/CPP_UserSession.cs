@@ -1,7 +1,7 @@
 namespace com.solralio.bdeimpl
 {
 [System.Runtime.InteropServices.ComVisible(false)]
-public class CPP_UserSession
+public partial class CPP_UserSession
 {
   private CPP_UserSession()
   {}
