@@ -23,7 +23,7 @@ Public Class XMLToDBUpdate
             oSSSFileCollection = oSSSFile
             sDSN = CStr(oSSSFile.Item("dsn"))
             sUser = CStr(oSSSFile.Item("user"))
-            sPWD = CStr(oSSSFile.Item("password"))
+            sPWD = EncodePWD(CStr(oSSSFile.Item("password")))
             g_WebDirectoryPath = CStr(oSSSFile.Item("webdirectory"))
             g_DatabaseType = Integer.Parse(CStr(oSSSFile.Item("ldbp")))
             g_CurrentAppln = CInt(oSSSFile.Item("SatelliteAppln"))
@@ -216,7 +216,7 @@ Public Class XMLToDBUpdate
             End If
 
             If oNode.Attributes.Count > 0 Then
-                sActionType = oNode.Attributes.Item("actionType").InnerText
+                sActionType = oNode.Attributes("actionType").InnerText
 
             End If
 
@@ -386,6 +386,7 @@ Public Class XMLToDBUpdate
         Dim oCollectionOfSQLs As New Collection
         Dim sStep As String = ""
         Dim oRecord As TABLEDATA
+        Dim oPreviousRecord As TABLEDATA
         Dim iPreviousPTR As Integer
         Dim sSelectSQL As String = ""
         Dim bIsPKKey As Boolean
@@ -413,7 +414,7 @@ Public Class XMLToDBUpdate
                     sUpdSQL = sUpdSQL & "upd_flag=0 "
                     sWHERE = PrepareWhereCondition(sBDEName, sTableName, iPreviousPTR, oFieldsCollection, sSelectSQL)
                     sql.eType = ""
-                    If g_BDEActionTaken = "delete" Or oRecord.BDEActionType = "delete" Then
+                    If g_BDEActionTaken = "delete" Or oPreviousRecord.BDEActionType = "delete" Then
                         sql.sDeleteStmt = sDeleteSQL & " " & sWHERE & sOracleDelimitor
                         sql.sUpdateStmt = ""
                         sql.sInsertStmt = ""
@@ -437,6 +438,7 @@ Public Class XMLToDBUpdate
                 AppendFieldNameAndValuesToSQL(sTableName, sFieldName, sFieldValue, sInsSQLFields, sInsSQLValues, sUpdSQL, sDeleteSQL, bNewSQL)
                 bNewSQL = False
                 iPreviousPTR = oRecord.RowPointer
+                oPreviousRecord = oRecord
 
             Next
 
@@ -931,11 +933,11 @@ End_ConvertBDEDateToDBDate:
 
             If sCutPeriodString.Contains("Y") Then
                 sYears = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("Y"))
-                sCutPeriodString = sCutPeriodString.Replace(sYears & "Y", "")
+                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("Y") + 1)
                 sMonths = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("M"))
-                sCutPeriodString = sCutPeriodString.Replace(sMonths & "M", "")
+                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("M") + 1)
                 sDays = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("D"))
-                sCutPeriodString = sCutPeriodString.Replace(sDays & "D", "")
+                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("D") + 1)
             End If
 
             sCutPeriodString = sCutPeriodString.Replace("T", "")
@@ -943,11 +945,11 @@ End_ConvertBDEDateToDBDate:
                 sHours = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("H"))
             End If
             If InStr(sCutPeriodString, "M") <> 0 Then
-                sCutPeriodString = sCutPeriodString.Replace(sHours & "H", "")
+                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("H") + 1)
                 sMinutes = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("M"))
             End If
             If InStr(sCutPeriodString, "S") <> 0 Then
-                sCutPeriodString = sCutPeriodString.Replace(sMinutes & "M", "")
+                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("M") + 1)
                 sSeconds = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("S"))
             End If
 
@@ -1171,6 +1173,7 @@ End_ConvertBDEDateToDBDate:
                             oWriter.WriteAttributeString("STATUS", "D")
 
                     End Select
+                    oWriter.WriteEndElement()
                 End If
                 If sTableName = "SERVICECONTRACTS" And sDBFieldName = "DSCA" Then
                     sDBFieldName = "DESC"
