@@ -88,7 +88,7 @@ Public Module General
         Return oConnection
     End Function
 
-    ' Appends the message to SynchronizerDataCopyLN.log beside the library when its level is within m_LogLevel.
+    ' Appends the message to SynchronizerDataCopyLN.log in the program's folder when its level is within m_LogLevel.
     ' Every caller passes False for both flags; what they stand for is not known, and they are not used.
     Public Sub WriteToLogFile(ByVal sMessage As String, ByVal iLevel As Integer, ByVal bFlag1 As Boolean, ByVal bFlag2 As Boolean)
         If iLevel > m_LogLevel Then Exit Sub

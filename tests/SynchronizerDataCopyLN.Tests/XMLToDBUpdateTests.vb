@@ -37,6 +37,17 @@ Public Class XMLToDBUpdateTests
     End Sub
 
     <Fact>
+    Public Sub Initalize_BStudioLoadsOnlyItsOwnAndCommonMappings()
+        Dim oKeys = Reset()
+        oKeys.Remove("ImplementationType")
+        oKeys.Add("1", "ImplementationType")
+        Dim oSync As New XMLToDBUpdate()
+        Assert.True(oSync.Initalize(oKeys))
+        Assert.True(oSync.UpdateDatabseFromXML(Msg("create", Bolt)))
+        Assert.Equal("A1|NULL|2", Rows("SELECT ITEM, DSCA, KITM FROM ITEMS")) ' description is mapped for BOLBOR only
+    End Sub
+
+    <Fact>
     Public Sub UpdateDatabseFromXML_CreatesChangesAndDeletesRows()
         Dim oSync = Start()
         Assert.True(oSync.UpdateDatabseFromXML(Msg("create", Bolt)))
