@@ -326,6 +326,10 @@ LoopNext:
             ' message below and leaves the stored path unchanged.
             FileSystem.Rename(strConfigFileNameWithPath, strNewConfigFilenameWithPath)
             strConfigFileNameWithPath = strNewConfigFilenameWithPath
+            strConfigFileName = strNewConfigFilename
+            ' The item shows the name with its extension, as FillListView lists it.
+            eventArgs.CancelEdit = True
+            LVConfig.Items(eventArgs.Item).Text = strNewConfigFilename
         End If
 
         Exit Sub

@@ -79,7 +79,7 @@ Module modGeneral
     ConFileName = BuildBSSFileName(ConFileName)
     ConFileWithPath = strConfigFileParentFolder & "\" & ConFileName
 
-    If IO.Directory.Exists(ConFileWithPath) Then
+    If IO.File.Exists(ConFileWithPath) Then
       If MsgBox(modGeneral.GetI18NString("SLBL0227"), MsgBoxStyle.YesNo) = MsgBoxResult.No Then
         CFName = ""
         Exit Function

@@ -1,0 +1,20 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Help > About: the program's name and version and the installed patch level.
+''' </summary>
+Friend Class frmAbout
+    Inherits System.Windows.Forms.Form
+
+    Private Sub frmAbout_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Dim sPatchLevel As String = ""
+
+        lblTitle.Text = APPLICATION_NAME
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
+        ' GetPatchLevelFromRegistry fails when the registry key is missing; the box then shows no
+        ' patch level.
+        On Error Resume Next
+        sPatchLevel = GetPatchLevelFromRegistry()
+        lblPatchLevel.Text = "Patch level " & sPatchLevel
+    End Sub
+End Class
