@@ -597,7 +597,7 @@ Err:
         If txtwebdirectory.Text.Length > 0 Then
             oBrowseFolder.SelectedPath = txtwebdirectory.Text
         Else
-            oBrowseFolder.SelectedPath = Windows.Forms.Application.ExecutablePath
+            oBrowseFolder.SelectedPath = Windows.Forms.Application.StartupPath
         End If
         oBrowseFolder.ShowDialog(Me)
         txtwebdirectory.Text = oBrowseFolder.SelectedPath
@@ -620,7 +620,7 @@ PROC_ERR:
         If txtLog.Text.Length > 0 Then
             oBrowseFolder.SelectedPath = txtLog.Text
         Else
-            oBrowseFolder.SelectedPath = Windows.Forms.Application.ExecutablePath & "\Log"
+            oBrowseFolder.SelectedPath = Windows.Forms.Application.StartupPath & "\Log"
         End If
         oBrowseFolder.ShowDialog(Me)
         txtLog.Text = oBrowseFolder.SelectedPath
