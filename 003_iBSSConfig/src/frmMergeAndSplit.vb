@@ -9,7 +9,9 @@ Option Explicit On
 Friend Class frmMergeAndSplit
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMergeAndSplit_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMergeAndSplit_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
+        ' The default instance is reused, so every opening shows the files chosen for it.
+        If Not Me.Visible Then Exit Sub
         lblSMS.Text = ProductName_EServiceRemote
         lblSS.Text = ProductName_BSS
         lblSMSFile.Text = FileIO.FileSystem.GetName(sFilesForMnS_SMS)
