@@ -124,6 +124,30 @@ Public Class ConfigurationSelectorTests
     End Sub
 
     <Fact>
+    Public Sub New_WritesNothingWhenTheNameDialogIsClosedWithoutOk()
+        PrepareProgramDir()
+        Dim bStillOpen As Boolean
+        Dim answers As New Dictionary(Of String, Action(Of Form)) From {
+            {"frmEditConfiguration", Sub(f)
+                                         Dim e = DirectCast(f, iBSSConfig.frmEditConfiguration)
+                                         e.txtdsn.Text = "typed"
+                                         e.cmdOK.PerformClick()
+                                         bStillOpen = e.Visible
+                                         e.cmdCancel.PerformClick()
+                                     End Sub},
+            {"frmConfigFileSelector", Sub(f)
+                                          Field(f, "txtFileName").Text = "typed"
+                                          f.Close()
+                                      End Sub}}
+
+        Dim messages = WithMainWindow(Sub(main) main.mnuNew.PerformClick(), answers)
+
+        Assert.Empty(messages)
+        Assert.True(bStillOpen)
+        Assert.Empty(Directory.GetFiles(LibDir))
+    End Sub
+
+    <Fact>
     Public Sub Update_LoadsTheSelectedFileAndSavesTheChangeBack()
         PrepareProgramDir(SssFile("a.sss", Config("4010", "first")), SssFile("b.sss", Config("1028", "ibss_ss")))
         Dim sLoaded As String = ""
