@@ -9,7 +9,7 @@ Public Class RunServerTests
     Public Sub RunServerConsole_StartsTheSynchronizerWithTheSelectedFile_FromMenuToolbarAndDoubleClick()
         PrepareProgramDir(SssFile("plain.sss", Config("1028", "ibss_ss")))
 
-        RunOnUiThread(
+        Dim messages = RunOnUiThread(
             Sub()
                 Dim main = ShowMainWindow()
                 main.mnuExecute.PerformClick()
@@ -17,6 +17,7 @@ Public Class RunServerTests
                 main.LVConfig.GetType().GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.LVConfig, {EventArgs.Empty})
             End Sub)
 
+        Assert.Empty(messages)
         Dim sExpected As String = "/F " & ProgramDir & "\lib\plain.sss"
         Assert.Equal({sExpected, sExpected, sExpected}, Recorded(Path.Combine(ProgramDir, "iBSrvSyn.log"), 3))
     End Sub
