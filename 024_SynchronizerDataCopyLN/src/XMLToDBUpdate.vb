@@ -386,7 +386,6 @@ Public Class XMLToDBUpdate
         Dim oCollectionOfSQLs As New Collection
         Dim sStep As String = ""
         Dim oRecord As TABLEDATA
-        Dim oPreviousRecord As TABLEDATA
         Dim iPreviousPTR As Integer
         Dim sSelectSQL As String = ""
         Dim bIsPKKey As Boolean
@@ -414,7 +413,7 @@ Public Class XMLToDBUpdate
                     sUpdSQL = sUpdSQL & "upd_flag=0 "
                     sWHERE = PrepareWhereCondition(sBDEName, sTableName, iPreviousPTR, oFieldsCollection, sSelectSQL)
                     sql.eType = ""
-                    If g_BDEActionTaken = "delete" Or oPreviousRecord.BDEActionType = "delete" Then
+                    If g_BDEActionTaken = "delete" Or oFieldsCollection.Item(i - 1).BDEActionType = "delete" Then
                         sql.sDeleteStmt = sDeleteSQL & " " & sWHERE & sOracleDelimitor
                         sql.sUpdateStmt = ""
                         sql.sInsertStmt = ""
@@ -438,7 +437,6 @@ Public Class XMLToDBUpdate
                 AppendFieldNameAndValuesToSQL(sTableName, sFieldName, sFieldValue, sInsSQLFields, sInsSQLValues, sUpdSQL, sDeleteSQL, bNewSQL)
                 bNewSQL = False
                 iPreviousPTR = oRecord.RowPointer
-                oPreviousRecord = oRecord
 
             Next
 
@@ -933,11 +931,11 @@ End_ConvertBDEDateToDBDate:
 
             If sCutPeriodString.Contains("Y") Then
                 sYears = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("Y"))
-                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("Y") + 1)
+                sCutPeriodString = sCutPeriodString.Replace(sYears & "Y", "")
                 sMonths = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("M"))
                 sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("M") + 1)
                 sDays = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("D"))
-                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("D") + 1)
+                sCutPeriodString = sCutPeriodString.Replace(sDays & "D", "")
             End If
 
             sCutPeriodString = sCutPeriodString.Replace("T", "")
@@ -945,11 +943,11 @@ End_ConvertBDEDateToDBDate:
                 sHours = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("H"))
             End If
             If InStr(sCutPeriodString, "M") <> 0 Then
-                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("H") + 1)
+                sCutPeriodString = sCutPeriodString.Replace(sHours & "H", "")
                 sMinutes = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("M"))
             End If
             If InStr(sCutPeriodString, "S") <> 0 Then
-                sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("M") + 1)
+                sCutPeriodString = sCutPeriodString.Replace(sMinutes & "M", "")
                 sSeconds = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("S"))
             End If
 
