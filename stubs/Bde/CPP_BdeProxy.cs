@@ -211,7 +211,7 @@ public partial class CPP_Logger
   /// <summary>
   /// The log file: GalraVio.Adapter.Bde.log in the temporary folder.
   /// </summary>
-  public static readonly string LogFile = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "GalraVio.Adapter.Bde.log");
+  private static readonly string LogFile = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "GalraVio.Adapter.Bde.log");
 
   public static void message(string text)
   {

@@ -26,7 +26,6 @@ namespace Bde.Tests
     public string Get(int i) { return getStringValue(i); }
     public void Set(int i, string v) { setStringValue(i, v); }
     public bool Has(int i) { return hasValue(i); }
-    public void Unset(int i) { unsetValue(i); }
     public bool GetBool() { return getBoolValue(FLAG); }
     public void SetBool(bool v) { setBoolValue(FLAG, v); }
     public byte GetByte() { return getByteValue(BYTE); }

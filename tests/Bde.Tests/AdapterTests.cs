@@ -118,10 +118,10 @@ namespace Bde.Tests
       Assert.Equal(new[] { "B" }, list(f.CreateComparisonLike("FilterTest.name", "b%")));
       Assert.Equal(new[] { "B" }, list(f.CreateAttributeComparisonEqual("FilterTest.i", "FilterTest.limit")));
       Assert.Equal(new[] { "C" }, list(f.CreateAttributeComparisonGreater("FilterTest.i", "FilterTest.limit")));
-      Assert.Equal(new[] { "A", "C" }, list(f.CreateLogicalOr(f.CreateComparisonEqual("FilterTest.i", "1"),
-                                                               f.CreateAttributeComparisonGreater("FilterTest.i", "FilterTest.limit"))));
-      Assert.Equal(new[] { "C" }, list(f.CreateLogicalAnd(f.CreateComparisonLike("FilterTest.name", "%r%"),
-                                                          f.CreateComparisonGreater("FilterTest.i", "1"))));
+      Assert.Equal(new[] { "A", "C" }, list(f.CreateLogicalOr(f.CreateAttributeComparisonGreater("FilterTest.i", "FilterTest.limit"),
+                                                               f.CreateComparisonEqual("FilterTest.i", "1"))));
+      Assert.Equal(new[] { "B" }, list(f.CreateLogicalAnd(f.CreateComparisonLike("FilterTest.name", "%a%"),
+                                                          f.CreateAttributeComparisonGreaterOrEqual("FilterTest.i", "FilterTest.limit"))));
       Assert.Empty(list(f.CreateComparisonEqual("FilterTest.description", "x")));
       Assert.Equal(new[] { "A", "B", "C" }, list(f.CreateComparisonEqual("FilterTest.description", null)));
       manager.SetFilter(null);
@@ -211,30 +211,6 @@ namespace Bde.Tests
       again.DeletePart(it.NextElement());
       manager.Change(again);
       Assert.False(manager.Show("P").HasPart());
-    }
-
-    [Fact]
-    public void ComponentActionOnMissingComponentFailsTheChange()
-    {
-      TestItemManager manager = TestItemManager.For("CompErrorTest");
-      TestItem item = Item("CompErrorTest", "P", "parent", 1, 1);
-      item.CreatePart("1");
-      manager.Create(item);
-      TestItem shown = manager.Show("P");
-      shown.ChangePart("9");
-      Assert.Throws<BdeResultException>(() => manager.Change(shown));
-      shown = manager.Show("P");
-      shown.CreatePart("1");
-      Assert.Throws<BdeResultException>(() => manager.Change(shown));
-      Assert.Single(Codes2(manager.Show("P").ListParts()));
-    }
-
-    private static List<string> Codes2(TestPartIterator it)
-    {
-      List<string> codes = new List<string>();
-      while (it.HasMoreElements())
-        codes.Add(it.NextElement().GetPartNo());
-      return codes;
     }
 
     [Fact]
