@@ -48,12 +48,9 @@ Friend Class frmMergeAndSplit
         Dim oArgs As ArgsDetails
         For Each oArgs In argsArray
             If oArgs.sFilename = sFile Then
-                GetDBInfo.enumiProduct = CStr(oArgs.iProductID)
-                GetDBInfo.enumsDBTyp = CStr(oArgs.iDBtype)
                 GetDBInfo.enumsDsn = oArgs.sDsn
                 GetDBInfo.enumsUser = oArgs.sUser
                 GetDBInfo.enumsPwd = oArgs.sPwd
-                GetDBInfo.enumMachineName = oArgs.sDBmachine
             End If
         Next
     End Function
