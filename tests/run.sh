@@ -13,6 +13,8 @@ if ! mysqladmin ping >/dev/null 2>&1; then
   (service mariadb start || service mysql start) >/dev/null
 fi
 export MONO_IOMAP=all
+# A time zone far from UTC, so that a date or time shifted to or from local time shows.
+export TZ=Pacific/Kiritimati
 dotnet build All.slnx
 status=0
 for p in tests/*/*.csproj tests/*/*.vbproj; do

@@ -8,8 +8,11 @@ Friend Class frmConfigFileSelector
     Inherits System.Windows.Forms.Form
 
     Private Sub frmConfigFileSelector_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
-        ' The default instance is reused, so every opening starts with an empty name.
-        If Me.Visible Then txtFileName.Text = ""
+        ' The default instance is reused, so every opening starts with an empty name and the focus in it.
+        If Me.Visible Then
+            txtFileName.Text = ""
+            Me.ActiveControl = txtFileName
+        End If
     End Sub
 
     Private Sub frmConfigFileSelector_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed

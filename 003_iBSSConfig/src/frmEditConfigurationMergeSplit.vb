@@ -81,10 +81,10 @@ LabelHandler:
 		Dim lRet As Integer
 		Dim Temp As String
 		
-        ' The platform combo is set before the fields so that it always has a selection after a
-        ' load.
+        ' The platform combo shows the stored ldbp ("2" is the second item) and always has a
+        ' selection after a load.
         If sApp = "SS" Then
-            ComboPlatform_SS.SelectedIndex = 0
+            ComboPlatform_SS.SelectedIndex = If(GetAttributeValueFromSSS(sApp, "ldbp") = "2", 1, 0)
         End If
         Select Case sApp
             Case "SS"
@@ -197,7 +197,6 @@ LabelHandler:
 
         If sApp = "SS" Then
             ' Stores the SS platform as a 1-based number: first item gives "1", second gives "2".
-            ' The load does not read ldbp back, and resets the combo to the first item instead.
             SaveAttributeValueToSSS(sApp, "ldbp", CStr(ComboPlatform_SS.SelectedIndex + 1))
         End If
         If sApp = "SMS" Then

@@ -12,8 +12,8 @@ mysql -u root -e "DROP DATABASE IF EXISTS sync_example; CREATE DATABASE sync_exa
   GRANT ALL ON sync_example.* TO 'sync_example'@'localhost';"
 cat "$here/../../024_SynchronizerDataCopyLN/src/Schema.sql" "$here/example.sql" | mysql -u root sync_example
 export ODBCINI="${TMPDIR:-/tmp}/sync_example_odbc.ini"
-printf '%s\n' '[sync_example]' 'Driver=/usr/lib/x86_64-linux-gnu/odbc/libmaodbc.so' 'Server=localhost' \
-  'Database=sync_example' 'InitStmt=SET sql_mode=ORACLE' 'Option=67108864' > "$ODBCINI"
+printf '%s\n' '[sync_example]' 'Driver=MariaDB Unicode' 'Server=localhost' \
+  'Database=sync_example' "InitStmt=SET sql_mode='ORACLE,NO_BACKSLASH_ESCAPES'" 'Option=67108864' > "$ODBCINI"
 cd "$here/bin/Debug/net48"
 status=0
 MONO_IOMAP=all mono SyncExample.exe "$here/example.sss" "$message" || status=$?

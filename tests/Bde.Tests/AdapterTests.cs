@@ -313,6 +313,29 @@ namespace Bde.Tests
       }
     }
 
+    [Theory]
+    [InlineData("fi-FI")]
+    [InlineData("th-TH")]
+    [InlineData("de-DE")]
+    [InlineData("en-US")]
+    public void DateTimeReadsBackUnshiftedUnderTheCurrentCulture(string name)
+    {
+      CultureInfo culture = Thread.CurrentThread.CurrentCulture;
+      // The setter writes its pattern with the current culture's time separator and calendar.
+      Thread.CurrentThread.CurrentCulture = new CultureInfo(name);
+      try
+      {
+        TestItem item = new TestItem("DateTimeTest", "D");
+        DateTime when = new DateTime(2021, 3, 4, 13, 5, 9);
+        item.SetDateTime(when);
+        Assert.Equal(when, item.GetDateTime());
+      }
+      finally
+      {
+        Thread.CurrentThread.CurrentCulture = culture;
+      }
+    }
+
     [Fact]
     public void MalformedValuesRaiseBdeException()
     {

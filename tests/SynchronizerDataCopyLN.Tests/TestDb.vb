@@ -31,9 +31,9 @@ Friend Module TestDb
         Dim sBase = AppDomain.CurrentDomain.BaseDirectory
         Rows(File.ReadAllText(Path.Combine(sBase, "Schema.sql")) & File.ReadAllText(Path.Combine(sBase, "TestData.sql")))
         Dim sIni = Path.Combine(Path.GetTempPath(), "sync_tests_odbc.ini")
-        File.WriteAllText(sIni, "[sync_tests]" & vbLf & "Driver=/usr/lib/x86_64-linux-gnu/odbc/libmaodbc.so" & vbLf &
+        File.WriteAllText(sIni, "[sync_tests]" & vbLf & "Driver=MariaDB Unicode" & vbLf &
                           "Server=localhost" & vbLf & "Database=sync_tests" & vbLf &
-                          "InitStmt=SET sql_mode=ORACLE" & vbLf & "Option=67108864" & vbLf)
+                          "InitStmt=SET sql_mode='ORACLE,NO_BACKSLASH_ESCAPES'" & vbLf & "Option=67108864" & vbLf)
         Environment.SetEnvironmentVariable("ODBCINI", sIni)
         If Directory.Exists(WebDir) Then Directory.Delete(WebDir, True)
         Directory.CreateDirectory(WebDir)

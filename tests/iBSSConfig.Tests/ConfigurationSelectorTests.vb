@@ -148,6 +148,33 @@ Public Class ConfigurationSelectorTests
     End Sub
 
     <Fact>
+    Public Sub New_TwiceInOneRun_TakesEachNameTypedIntoTheFocusedField()
+        PrepareProgramDir()
+        Dim names As New Queue(Of String)({"first", "second"})
+        Dim answers As New Dictionary(Of String, Action(Of Form)) From {
+            {"frmEditConfiguration", Sub(f)
+                                         Dim e = DirectCast(f, iBSSConfig.frmEditConfiguration)
+                                         e.txtdsn.Text = "dsn"
+                                         e.cmdOK.PerformClick()
+                                         ' A name taken as cancelled leaves the editor open.
+                                         If e.Visible Then e.cmdCancel.PerformClick()
+                                     End Sub},
+            {"frmConfigFileSelector", Sub(f)
+                                          ' Typed into the focused control, then Enter, as a user does.
+                                          f.ActiveControl.Text = names.Dequeue()
+                                          GetType(Form).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Keys.Enter})
+                                      End Sub}}
+
+        Dim messages = WithMainWindow(Sub(main)
+                                          main.mnuNew.PerformClick()
+                                          main.mnuNew.PerformClick()
+                                      End Sub, answers)
+
+        Assert.Empty(messages)
+        Assert.Equal({"first.sss", "second.sss"}, Directory.GetFiles(LibDir).Select(AddressOf Path.GetFileName).OrderBy(Function(s) s))
+    End Sub
+
+    <Fact>
     Public Sub Update_LoadsTheSelectedFileAndSavesTheChangeBack()
         PrepareProgramDir(SssFile("a.sss", Config("4010", "first")), SssFile("b.sss", Config("1028", "ibss_ss")))
         Dim sLoaded As String = ""

@@ -128,6 +128,7 @@ Public Class MergeAndSplitTests
         Dim sSMS As String() = sFile.TakeWhile(Function(l) l <> "[SS]").ToArray()
         Assert.Contains("dsn=ibss_other", sSS)
         Assert.Contains("owbuscomponent=NEWBC", sSS)
+        Assert.Contains("ldbp=2", sSS)
         Assert.Contains("dsn=ibss_sms", sSMS)
         Assert.Contains("password=" & DbPasswordInFile, sSMS)
         Assert.Contains("mns=1", sSMS)

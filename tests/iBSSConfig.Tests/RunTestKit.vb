@@ -61,8 +61,9 @@ Friend Module RunTestKit
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "ibss_tests_odbc.ini")
         Dim sText As String = ""
         For Each dsn In {"Default", "ibss_sms", "ibss_ss", "localhost"}
-            sText &= "[" & dsn & "]" & vbLf & "Driver=/usr/lib/x86_64-linux-gnu/odbc/libmaodbc.so" & vbLf & "Server=localhost" & vbLf &
-                "Database=" & If(dsn = "localhost", "ibss_sms", If(dsn = "Default", "ibss_none", dsn)) & vbLf
+            sText &= "[" & dsn & "]" & vbLf & "Driver=MariaDB Unicode" & vbLf & "Server=localhost" & vbLf &
+                "Database=" & If(dsn = "localhost", "ibss_sms", If(dsn = "Default", "ibss_none", dsn)) & vbLf &
+                "InitStmt=SET sql_mode='ORACLE,NO_BACKSLASH_ESCAPES'" & vbLf
         Next
         File.WriteAllText(sFile, sText)
         Environment.SetEnvironmentVariable("ODBCINI", sFile)
@@ -104,7 +105,7 @@ Friend Module RunTestKit
     ''' Runs action on a new STA thread, as the program's Main does, so the forms' default
     ''' instances are fresh. While it runs, every message box is answered Yes and its text kept in
     ''' messages, the splash is closed, and a form whose type name is a key of answers is handed to
-    ''' that answer once it shows.
+    ''' that answer each time it shows.
     ''' </summary>
     Public Function RunOnUiThread(ByVal action As Action, Optional ByVal answers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
         Dim messages As New List(Of String)
@@ -115,6 +116,8 @@ Friend Module RunTestKit
                 Dim timer As New Timer With {.Interval = 100}
                 AddHandler timer.Tick,
                     Sub()
+                        ' A reused form that was hidden is answered again when it shows again.
+                        answered.RemoveWhere(Function(f) Not f.Visible)
                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                             If Not f.Visible OrElse answered.Contains(f) Then Continue For
                             Dim sType As String = f.GetType().Name

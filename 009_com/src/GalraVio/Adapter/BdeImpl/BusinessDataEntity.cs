@@ -155,10 +155,11 @@ namespace GalraVio.Adapter.BdeImpl
       System.DateTime value = new System.DateTime();
       try
       {
-        // setDateTimeValue labels the unconverted time with a literal Z, so it is read back without
-        // shifting it to local time.
-        value = System.DateTime.Parse(sValue, System.Globalization.CultureInfo.InvariantCulture,
-                                      System.Globalization.DateTimeStyles.AdjustToUniversal);
+        // setDateTimeValue's pattern under the same current culture (its time separator and
+        // calendar); the Z it labels the unconverted time with is read back without shifting it.
+        value = System.DateTime.ParseExact(sValue, @"yyyy\-MM\-dd\THH:mm:ssZ",
+                                           System.Globalization.CultureInfo.CurrentCulture,
+                                           System.Globalization.DateTimeStyles.AdjustToUniversal);
       }
       catch (System.Exception exc)
       {
