@@ -13,11 +13,6 @@ Public Class ConfigurationSelectorTests
         Return iBSSConfig.GetI18NString(sId)
     End Function
 
-    ''' <summary>Runs steps on the shown main window, answering the dialogs in answers.</summary>
-    Private Shared Function WithMainWindow(ByVal steps As Action(Of iBSSConfig.frmConfigurationSelector), Optional ByVal answers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
-        Return RunOnUiThread(Sub() steps(ShowMainWindow()), answers)
-    End Function
-
     Private Shared Function Editor(ByVal action As Action(Of iBSSConfig.frmEditConfiguration)) As Dictionary(Of String, Action(Of Form))
         Return New Dictionary(Of String, Action(Of Form)) From {
             {"frmEditConfiguration", Sub(f) action(DirectCast(f, iBSSConfig.frmEditConfiguration))},

@@ -19,9 +19,8 @@ Public Class MergeAndSplitTests
         CreateDatabase("ibss_ss", 6, "(0,'1028','PUB1','BCC')", "(1,'1028','PUB1','BCD')", "(2,'1028','PUB3','BCE')", "(3,'1028',NULL,'BCY')")
         PrepareProgramDir(SssFile("mns.sss", Merged()))
 
-        Dim messages = RunOnUiThread(
-            Sub()
-                Dim main = ShowMainWindow()
+        Dim messages = WithMainWindow(
+            Sub(main)
                 SelectFiles(main, "mns.sss")
                 main.mnuExecute.PerformClick()
             End Sub)
@@ -60,9 +59,8 @@ Public Class MergeAndSplitTests
                                           PressOk(f)
                                       End Sub}}
 
-        Dim messages = RunOnUiThread(
-            Sub()
-                Dim main = ShowMainWindow()
+        Dim messages = WithMainWindow(
+            Sub(main)
                 SelectFiles(main, "sms.sss", "ss.sss")
                 main.MnSConfig.PerformClick()
                 bBold = main.LVConfig.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "merged.sss").Font.Bold
@@ -88,9 +86,8 @@ Public Class MergeAndSplitTests
                                                                                            End Sub}}
         Dim messages As New List(Of String)
         For Each pair In {({"a.sss", "b.sss"}), ({"a.sss", "e.sss"})}
-            messages.AddRange(RunOnUiThread(
-                Sub()
-                    Dim main = ShowMainWindow()
+            messages.AddRange(WithMainWindow(
+                Sub(main)
                     SelectFiles(main, pair)
                     main.MnSConfig.PerformClick()
                 End Sub, answers))
@@ -114,9 +111,8 @@ Public Class MergeAndSplitTests
                                                    edit.bOk.PerformClick()
                                                End Sub}}
 
-        Dim messages = RunOnUiThread(
-            Sub()
-                Dim main = ShowMainWindow()
+        Dim messages = WithMainWindow(
+            Sub(main)
                 SelectFiles(main, "mns.sss")
                 main.mnuUpdate.PerformClick()
             End Sub, answers)
@@ -149,9 +145,8 @@ Public Class MergeAndSplitTests
                                                        change(DirectCast(f, iBSSConfig.frmEditConfigurationMergeSplit))
                                                        DirectCast(f, iBSSConfig.frmEditConfigurationMergeSplit).bOk.PerformClick()
                                                    End Sub}}
-            messages.AddRange(RunOnUiThread(
-                Sub()
-                    Dim main = ShowMainWindow()
+            messages.AddRange(WithMainWindow(
+                Sub(main)
                     SelectFiles(main, "mns.sss")
                     main.mnuUpdate.PerformClick()
                 End Sub, answers))

@@ -9,9 +9,8 @@ Public Class RunServerTests
     Public Sub RunServerConsole_StartsTheSynchronizerWithTheSelectedFile_FromMenuToolbarAndDoubleClick()
         PrepareProgramDir(SssFile("plain.sss", Config("1028", "ibss_ss")))
 
-        Dim messages = RunOnUiThread(
-            Sub()
-                Dim main = ShowMainWindow()
+        Dim messages = WithMainWindow(
+            Sub(main)
                 main.mnuExecute.PerformClick()
                 main._tbExecute_Button1.PerformClick()
                 main.LVConfig.GetType().GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.LVConfig, {EventArgs.Empty})
@@ -30,9 +29,8 @@ Public Class RunServerTests
                           SssFile("ora.sss", Config("4009", "ibss_sms", ldbp:=2)),
                           SssFile("eservice.sss", Config("4010", "ibss_none")))
 
-        Dim messages = RunOnUiThread(
-            Sub()
-                Dim main = ShowMainWindow()
+        Dim messages = WithMainWindow(
+            Sub(main)
                 SelectFiles(main, "ss.sss", "ora.sss", "eservice.sss")
                 main.mnuExecuteJS_Click(main.mnuExecuteJS, EventArgs.Empty)
             End Sub)
@@ -50,9 +48,8 @@ Public Class RunServerTests
         CreateDatabase("ibss_ss", 5)
         PrepareProgramDir(SssFile("sms.sss", Config("4009", "ibss_sms")), SssFile("ss.sss", Config("1028", "ibss_ss")))
 
-        RunOnUiThread(
-            Sub()
-                Dim main = ShowMainWindow()
+        WithMainWindow(
+            Sub(main)
                 SelectFiles(main, "sms.sss", "ss.sss")
                 main.mnuExecuteJS_Click(main.mnuExecuteJS, EventArgs.Empty)
             End Sub)

@@ -166,6 +166,11 @@ Friend Module RunTestKit
         Return messages
     End Function
 
+    ''' <summary>Runs steps on the shown main window, answering the dialogs in answers.</summary>
+    Public Function WithMainWindow(ByVal steps As Action(Of iBSSConfig.frmConfigurationSelector), Optional ByVal answers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
+        Return RunOnUiThread(Sub() steps(ShowMainWindow()), answers)
+    End Function
+
     ''' <summary>Shows the main window (its Load lists lib\) and returns it.</summary>
     Public Function ShowMainWindow() As iBSSConfig.frmConfigurationSelector
         Dim main As iBSSConfig.frmConfigurationSelector = iBSSConfig.My.MyProject.Forms.frmConfigurationSelector
