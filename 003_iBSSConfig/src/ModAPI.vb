@@ -27,7 +27,8 @@ Friend Module ModAPI
     Dim registryKey As Microsoft.Win32.RegistryKey
     Dim strPatchLevel As String
     registryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\DORVODOR Global\DORVODOR Service Synchronizer", False)
-    strPatchLevel = CStr(registryKey.GetValue("Solution"))
+    strPatchLevel = CStr(registryKey?.GetValue("Solution"))
+    registryKey?.Close()
     Return strPatchLevel
   End Function
 

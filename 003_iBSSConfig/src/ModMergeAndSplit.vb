@@ -11,7 +11,7 @@ Module ModMergeAndSplit
 	Public Function ExecuteMergeAndSplit(ByRef SSSFileWithPath As String)
         On Error GoTo ErrHandler
 
-        SplitSSSFiles(SSSFileWithPath) 'split the serverside selected file to different Files for various Products
+        If SplitSSSFiles(SSSFileWithPath) <> 1 Then Exit Function 'split the serverside selected file to different Files for various Products
 
         Dim sArgument As String
 
@@ -60,8 +60,8 @@ ErrHandler:
     '****************************************************************************************************
     Public Function SplitSSSFiles(ByVal sFile As String) As Short
         On Error GoTo ErrHandler
-        executeConsole(sFile, "SMS") 'Run the program for SMS product
-        executeConsole(sFile, "SS") 'Run the program For SS Product
+        If executeConsole(sFile, "SMS") <> 1 Then Exit Function 'Run the program for SMS product
+        If executeConsole(sFile, "SS") <> 1 Then Exit Function 'Run the program For SS Product
         SplitSSSFiles = 1 'If everything in the function goes all right, Return 1
         Exit Function
 ErrHandler:
@@ -79,13 +79,14 @@ ErrHandler:
         Dim sBuffer As String
         sPath = My.Application.Info.DirectoryPath & "\lib\" & sFilename
         Dim oFile As System.IO.StreamWriter
+        Dim lLength As Integer
         WriteSectionToMNSFile = False
 
-        sBuffer = Space(350)
+        sBuffer = Space(32767)
 
-        'Default -- 350
-        GetPrivateProfileSection(sApp, sBuffer, 350, strConfigFileNameWithPath)
-        sBuffer = Replace(sBuffer, Chr(0), vbCrLf)
+        'Default -- 32767, the largest section the profile functions return
+        lLength = GetPrivateProfileSection(sApp, sBuffer, 32767, strConfigFileNameWithPath)
+        sBuffer = Replace(Left(sBuffer, lLength), Chr(0), vbCrLf)
         oFile = System.IO.File.CreateText(sPath)
         oFile.Write(sBuffer)
         oFile.Close()
@@ -104,7 +105,7 @@ ErrHandler:
         Dim s As Object
 
         executeConsole = False
-        argstring = " /F " & strFile & " /C " & sApp
+        argstring = " /F """ & strFile & """ /C " & sApp
 
         s = Shell("iBSrvSyn.exe " & argstring, AppWinStyle.NormalFocus)
         executeConsole = 1
@@ -190,7 +191,7 @@ ErrHandler:
         oOdbcDataReader = OdbcComm.ExecuteReader()
 
         Do While oOdbcDataReader.Read
-            sPublisherBusComp = oOdbcDataReader("publisherBC")
+            sPublisherBusComp = Trim(oOdbcDataReader("publisherBC"))
             sConsumerBusComp = Trim(oOdbcDataReader("BCName"))
 
             ' Check if Rows with PublisherBusComp in Table
@@ -203,7 +204,7 @@ ErrHandler:
             Else
                 bFound = bFoundArr(0)("ClientBusComp") 'Client Bus Comp
                 ' Deal with bFound Rows
-                If InStr(bFound, sConsumerBusComp) = 0 Then
+                If Array.IndexOf(Split(bFound, ";"), sConsumerBusComp) < 0 Then
                     bFoundArr(0)("ClientBusComp") = bFound & ";" & sConsumerBusComp
                 End If
             End If

@@ -107,6 +107,7 @@ Module ShellProcess
 		
 		'Close the process handle
 		retval = CloseHandle(ProcessInfo.hProcess)
+		retval = CloseHandle(ProcessInfo.hThread)
 	End Sub
 	
 	Public Function ExecuteJavaCommand(ByRef sBusCompType As String, ByRef sConnPointSvr As String, ByRef sConnPointPort As String, ByRef sLdapUID As String, ByRef sLdapPwd As String, ByRef sBusComponentName As String, ByRef sCompany As String) As Boolean
@@ -202,14 +203,14 @@ ErrHandler:
 			OdbcComm = SMSConnection.CreateCommand()
 			OdbcComm.CommandText = sUpdateDBStmt
 			OdbcComm.Parameters.AddWithValue("publisherBC", Trim(frmMergeAndSplit.txtPublisherBusComp.Text))
-			OdbcComm.ExecuteReader()
+			OdbcComm.ExecuteNonQuery()
 		Else 'Service Scheduler DSN
 			' Execute Update Statement on ODBC Database
 			Dim OdbcComm As New System.Data.Odbc.OdbcCommand 'Trappable problem at the Object Variable Level
 			OdbcComm = SSConnection.CreateCommand()
 			OdbcComm.CommandText = sUpdateDBStmt
 			OdbcComm.Parameters.AddWithValue("publisherBC", Trim(frmMergeAndSplit.txtPublisherBusComp.Text))
-			OdbcComm.ExecuteReader()
+			OdbcComm.ExecuteNonQuery()
 		End If
 		
 		Exit Function

@@ -11,9 +11,7 @@ Friend Class frmAbout
 
         lblTitle.Text = APPLICATION_NAME
         lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
-        ' GetPatchLevelFromRegistry fails when the registry key is missing; the box then shows no
-        ' patch level.
-        On Error Resume Next
+        ' With the registry key missing, the box shows no patch level.
         sPatchLevel = GetPatchLevelFromRegistry()
         lblPatchLevel.Text = "Patch level " & sPatchLevel
     End Sub

@@ -323,7 +323,7 @@ LoopNext:
             strNewConfigFilename = BuildBSSFileName(Label)
             strNewConfigFilenameWithPath = strConfigFileParentFolder & "\" & strNewConfigFilename
             ' The new name gets its extension from BuildBSSFileName. A failed rename goes to the
-            ' message below and leaves the stored path unchanged.
+            ' message below, leaves the stored path unchanged and cancels the edit.
             FileSystem.Rename(strConfigFileNameWithPath, strNewConfigFilenameWithPath)
             strConfigFileNameWithPath = strNewConfigFilenameWithPath
             strConfigFileName = strNewConfigFilename
@@ -335,6 +335,7 @@ LoopNext:
         Exit Sub
 
 Err_Renamed:
+        eventArgs.CancelEdit = True
         MsgBox(Err.Description)
     End Sub
 
@@ -495,7 +496,7 @@ Err_Renamed:
         If bMnSFileSelected Then
             ExecuteMergeAndSplit(strConfigFileNameWithPath)
         Else
-            sBaseCommand = " /F " & strConfigFileNameWithPath
+            sBaseCommand = " /F """ & strConfigFileNameWithPath & """"
             '--Start the SS Process with the argument
             sStartCommand = "iBSrvSyn.exe " & sBaseCommand
             ' The executable is named without a folder, so Windows finds it by its usual search
@@ -503,7 +504,7 @@ Err_Renamed:
             ProcessId = Shell(sStartCommand, AppWinStyle.NormalFocus)
 
             '--if we have run sms then also run the JavaServer
-            If LVConfig.FocusedItem.SubItems(1).Text <> "SSA eService" Then
+            If LVConfig.FocusedItem.SubItems.Count < 2 OrElse LVConfig.FocusedItem.SubItems(1).Text <> "SSA eService" Then
                 If bMnSFileSelected Then
                     Call mnuExecuteJS_Click(mnuExecuteJS, New System.EventArgs())
                 End If

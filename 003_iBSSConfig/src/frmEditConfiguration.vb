@@ -376,7 +376,7 @@ Friend Class frmEditConfiguration
 
 Err:
         LoadConfiguration = False
-        ConfigInput.Close()
+        If Not ConfigInput Is Nothing Then ConfigInput.Close()
         MsgBox(GetI18NString("SLBL0167"))
     End Function
 
@@ -438,6 +438,7 @@ Err:
         Exit Function
 Err:
         SaveConfiguration = False
+        If Not ConfigText Is Nothing Then ConfigText.Close()
         ' Clearing the path makes the next save ask for a file name again.
         strConfigFileNameWithPath = ""
         MsgBox(GetI18NString("SLBL0356"))
@@ -599,8 +600,9 @@ Err:
         Else
             oBrowseFolder.SelectedPath = Windows.Forms.Application.StartupPath
         End If
-        oBrowseFolder.ShowDialog(Me)
-        txtwebdirectory.Text = oBrowseFolder.SelectedPath
+        If oBrowseFolder.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            txtwebdirectory.Text = oBrowseFolder.SelectedPath
+        End If
 PROC_ERR:
         If Err.Description <> Nothing Then
         End If
@@ -622,8 +624,9 @@ PROC_ERR:
         Else
             oBrowseFolder.SelectedPath = Windows.Forms.Application.StartupPath & "\Log"
         End If
-        oBrowseFolder.ShowDialog(Me)
-        txtLog.Text = oBrowseFolder.SelectedPath
+        If oBrowseFolder.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            txtLog.Text = oBrowseFolder.SelectedPath
+        End If
     End Sub
 
     Private Sub frmClose(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -12,13 +12,14 @@ Friend Class frmEditConfigurationMergeSplit
     End Sub
 
     Private Sub bOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bOk.Click
-        ' Nothing is written unless every check passes. The SMS section is saved before SS.
+        ' Nothing is written, and the form stays open, unless every check passes. The SMS section
+        ' is saved before SS.
         If ValidateInputs() Then
             SaveMergeAndSplitConfiguration("SMS", 0)
             SaveMergeAndSplitConfiguration("SS", 1)
+            Me.Close()
+            Me.Dispose()
         End If
-        Me.Close()
-        Me.Dispose()
     End Sub
 	
 	Private Sub BtnBrowseLog_SS_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnBrowseLog_SS.Leave
@@ -49,10 +50,10 @@ Friend Class frmEditConfigurationMergeSplit
         Else
             oBrowseFolder.SelectedPath = System.Windows.Forms.Application.StartupPath
         End If
-        ' If the dialog is cancelled, SelectedPath keeps the preset value, and that value is
-        ' copied into the box.
-        oBrowseFolder.ShowDialog(Me)
-        txtwebdirectory.Text = oBrowseFolder.SelectedPath
+        ' A cancelled dialog leaves the box as it was.
+        If oBrowseFolder.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            txtwebdirectory.Text = oBrowseFolder.SelectedPath
+        End If
 LabelHandler: 
         If Err.Description <> vbNullString Then
         End If
@@ -224,8 +225,9 @@ LabelHandler:
             SaveAttributeValueToSSS(sApp, "password", "")
             SaveAttributeValueToSSS(sApp, "savepass", "0")
         End If
-        ' autologin and mns are written as 1 on every save, whatever the Auto Login box shows.
-        SaveAttributeValueToSSS(sApp, "autologin", "1")
+        ' autologin follows the Auto Login box, which counts only with Save Password; mns is
+        ' written as 1 on every save.
+        SaveAttributeValueToSSS(sApp, "autologin", If(ChkSavePass.Checked And ChkAutoLogin.Checked, "1", "0"))
         SaveAttributeValueToSSS(sApp, "mns", "1")
         lRet = 1
 
@@ -294,8 +296,9 @@ LabelHandler:
         Else
             oBrowseFolder.SelectedPath = System.Windows.Forms.Application.StartupPath & "\Log"
         End If
-        oBrowseFolder.ShowDialog(Me)
-        txtLogpath_MS.Text = oBrowseFolder.SelectedPath
+        If oBrowseFolder.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            txtLogpath_MS.Text = oBrowseFolder.SelectedPath
+        End If
 LabelHandler: 
         If Err.Description <> vbNullString Then
         End If
@@ -309,8 +312,9 @@ LabelHandler:
         Else
             oBrowseFolder.SelectedPath = System.Windows.Forms.Application.StartupPath & "\Log"
         End If
-        oBrowseFolder.ShowDialog(Me)
-        txtLogpath_SS.Text = oBrowseFolder.SelectedPath
+        If oBrowseFolder.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            txtLogpath_SS.Text = oBrowseFolder.SelectedPath
+        End If
 LabelHandler: 
         If Err.Description <> vbNullString Then
         End If

@@ -151,14 +151,14 @@ ErrorHandler:
     Dim tbctrls
     For Each objControls In frmEditConfiguration.Controls
       If TypeOf objControls Is Label Or TypeOf objControls Is Button Or TypeOf objControls Is CheckBox Then
-        objControls.Caption = GetI18NString(CStr(objControls.Tag))
+        objControls.Text = GetI18NString(CStr(objControls.Tag))
       End If
       If TypeOf objControls Is TabControl Then
-        objControls.Tabs(1).Caption = GetI18NString(CStr(objControls.Tabs(1).Tag))
-        objControls.Tabs(1).ToolTipText = GetI18NString(CStr(objControls.Tabs(1).ToolTipText))
+        objControls.TabPages(0).Text = GetI18NString(CStr(objControls.TabPages(0).Tag))
+        objControls.TabPages(0).ToolTipText = GetI18NString(CStr(objControls.TabPages(0).ToolTipText))
 
-        objControls.Tabs(2).Caption = GetI18NString(CStr(objControls.Tabs(2).Tag))
-        objControls.Tabs(2).ToolTipText = GetI18NString(CStr(objControls.Tabs(2).ToolTipText))
+        objControls.TabPages(1).Text = GetI18NString(CStr(objControls.TabPages(1).Tag))
+        objControls.TabPages(1).ToolTipText = GetI18NString(CStr(objControls.TabPages(1).ToolTipText))
       End If
     Next objControls
 
@@ -204,14 +204,15 @@ ErrorHandler:
     WritePropertyToFile(fsoStream, "screen", PC.screen)
     WritePropertyToFile(fsoStream, "batchsize", PC.batchSize)
     WritePropertyToFile(fsoStream, "delay", PC.Delay)
-    functionReturnValue = True
+    saveConfigurationFromComandLine = True
 
     fsoStream.Close()
 
     Exit Function
 
 ErrHandler:
-    functionReturnValue = False
+    saveConfigurationFromComandLine = False
+    If Not fsoStream Is Nothing Then fsoStream.Close()
     strConfigFileNameWithPath = ""
     MsgBox(modGeneral.GetI18NString("SLBL0356"))
   End Function
@@ -275,11 +276,11 @@ ErrHandler:
 
     filestream = System.IO.File.OpenText(sCmpntSSFile)
     strConfigText = strConfigText & "[SS]" & vbNewLine & filestream.ReadToEnd
+    filestream.Close()
 
     'create an new MnSFile
     objConfigFile = System.IO.File.CreateText(sCmpntMnSFile)
     objConfigFile.Write(strConfigText)
-    filestream.Close()
     objConfigFile.Close()
 
 

@@ -681,7 +681,7 @@ End_MakeSQL:
         Dim oEnumColls As Collection
         Dim sStep As String = ""
         Dim odbcReader As OdbcDataReader = Nothing
-        Dim oTempConnection As OdbcConnection
+        Dim oTempConnection As OdbcConnection = Nothing
 
         Try
             oTempConnection = New OdbcConnection(g_DBConnString)
@@ -699,6 +699,7 @@ End_MakeSQL:
                 oEnumColls.Add(odbcReader.Item("ERPENUMVALUE"), odbcReader.Item("ERPENUMNAME").ToString)
             Loop
             odbcReader.Close()
+            oTempConnection.Close()
             sSQLCMD = Nothing
             sStep = "looping done"
             BuildEnumCollection = oEnumColls
@@ -707,6 +708,9 @@ End_MakeSQL:
             WriteToLogFile("Error in BuildEnumCollection at " & sStep & " " & ex.Message, 1, False, False)
             If Not odbcReader Is Nothing AndAlso Not odbcReader.IsClosed Then
                 odbcReader.Close()
+            End If
+            If Not oTempConnection Is Nothing Then
+                oTempConnection.Close()
             End If
             sSQLCMD = Nothing
             BuildEnumCollection = Nothing
@@ -832,9 +836,9 @@ End_MakeSQL:
                 sValue = sFormattedDate
             Case "Number"
                 sValue = "0"
-                Dim iValue As Integer
-                If Int32.TryParse(sFieldVal.Trim(), iValue) Then
-                    sValue = iValue.ToString()
+                Dim dValue As Decimal
+                If Decimal.TryParse(sFieldVal.Trim(), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, dValue) Then
+                    sValue = dValue.ToString(Globalization.CultureInfo.InvariantCulture)
                 End If
                 sUnformattedValue = sValue
             Case "Period"
@@ -848,7 +852,7 @@ End_MakeSQL:
                 sUnformattedValue = sValue
             Case Else
                 sStep = "entered in else case"
-                sValue = sFieldVal
+                sValue = "'" & sFieldVal.Replace("'", "''") & "'"
                 sUnformattedValue = sFieldVal
         End Select
         Return sValue
@@ -885,9 +889,9 @@ End_MakeSQL:
                 sDBDate = sDBDate.Replace("T", " ")
                 sDBDate = sDBDate.Replace("Z", "")
                 sStep = "convert to local time"
-                If DateTime.TryParse(sDBDate, dt) Then
+                If DateTime.TryParse(sDBDate, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dt) Then
                     dt = dt.ToLocalTime()
-                    sDBDate = dt.ToString(sFmt)
+                    sDBDate = dt.ToString(sFmt, Globalization.CultureInfo.InvariantCulture)
                 Else
                     sStep = "convert to local time - error"
                     sDBDate = sDBDate
@@ -898,8 +902,8 @@ End_MakeSQL:
                     sDBDate = sDBDate.Replace("T", " ")
                     sStep = "convert to local time"
 
-                    If DateTime.TryParse(sDBDate, dt) Then
-                        sDBDate = dt.ToString(sFmt)
+                    If DateTime.TryParse(sDBDate, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dt) Then
+                        sDBDate = dt.ToString(sFmt, Globalization.CultureInfo.InvariantCulture)
                     Else
                         sStep = "convert to local time - error"
                         sDBDate = sDBDate
@@ -932,8 +936,12 @@ End_ConvertBDEDateToDBDate:
             If sCutPeriodString.Contains("Y") Then
                 sYears = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("Y"))
                 sCutPeriodString = sCutPeriodString.Replace(sYears & "Y", "")
+            End If
+            If sCutPeriodString.Split("T"c)(0).Contains("M") Then
                 sMonths = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("M"))
                 sCutPeriodString = sCutPeriodString.Substring(sCutPeriodString.IndexOf("M") + 1)
+            End If
+            If sCutPeriodString.Contains("D") Then
                 sDays = Mid(sCutPeriodString, 1, sCutPeriodString.IndexOf("D"))
                 sCutPeriodString = sCutPeriodString.Replace(sDays & "D", "")
             End If
@@ -959,7 +967,7 @@ End_ConvertBDEDateToDBDate:
         Catch ex As Exception
             WriteToLogFile("Error in ConvertBDEPeriodDateToNumeric at " & sStepName & " " & ex.Message, 1, False, False)
         End Try
-        Return dNewPeriod.ToString
+        Return dNewPeriod.ToString(Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Public Function PrepareWhereCondition(ByVal sBDEName As String, ByVal sTablename As String, ByVal iRowPointer As Integer, ByVal oFieldColl As Collection, ByRef sSelectStmt As String) As String
@@ -1078,7 +1086,7 @@ End_ConvertBDEDateToDBDate:
                             oTempData.DBIsPKKey = Field_Type.PK
                             oTempData.DBFieldName = "ract"
                             sValue = oTempData.FieldValue.Substring(8, oTempData.FieldValue.Length - 8)
-                            oTempData.DBFieldValue = "'" & sValue & "'"
+                            oTempData.DBFieldValue = "'" & sValue.Replace("'", "''") & "'"
                             oTempData.BDEFieldName = "CCAL"
                             oTempData.FieldValue = sValue
                             oFieldCol.Add(oTempData, sKey)
@@ -1095,7 +1103,7 @@ End_ConvertBDEDateToDBDate:
     End Function
 
     Public Function WriteChangeDataXMLForMobileService(ByVal oFieldsCollection As Collection) As Boolean
-        Dim oWriter As System.Xml.XmlWriter
+        Dim oWriter As System.Xml.XmlWriter = Nothing
         Dim xmlSettings As System.Xml.XmlWriterSettings
         Dim i As Integer
         Dim oData As TABLEDATA
@@ -1122,7 +1130,7 @@ End_ConvertBDEDateToDBDate:
             sFileTime = Date.UtcNow.ToString("yyyy-MM-dd HH-mm-ss")
             oWriter = Xml.XmlWriter.Create(g_WebDirectoryPath & "\" & "test.xml", xmlSettings)
             oWriter.WriteStartElement("VOMasterData")
-            oWriter.WriteAttributeString("COMP", "293")
+            oWriter.WriteAttributeString("COMP", g_CompanyNumber)
             oWriter.WriteAttributeString("TIME", sTime)
 
             For i = 1 To oFieldsCollection.Count
@@ -1141,7 +1149,7 @@ End_ConvertBDEDateToDBDate:
                         oWriter.Close()
                         oWriter = Xml.XmlWriter.Create(g_WebDirectoryPath & "\" & sTableName & "-" & sFileTime & ".xml")
                         oWriter.WriteStartElement("VOMasterData")
-                        oWriter.WriteAttributeString("COMP", "293")
+                        oWriter.WriteAttributeString("COMP", g_CompanyNumber)
                         oWriter.WriteAttributeString("TIME", sTime)
                         oWriter.WriteStartElement(sTableName)
                     End If
@@ -1184,8 +1192,10 @@ End_ConvertBDEDateToDBDate:
             FileIO.FileSystem.RenameFile(g_WebDirectoryPath & "\" & "test.xml", sFileName & "-" & sFileTime & ".xml")
             bResult = True
         Catch ex As Exception
-            oWriter.Close()
-            Kill(g_WebDirectoryPath & "\" & "test.xml")
+            If Not oWriter Is Nothing Then
+                oWriter.Close()
+                Kill(g_WebDirectoryPath & "\" & "test.xml")
+            End If
             WriteToLogFile("Error in WriteChangeDataXML at " & sStep & " " & ex.Message, 1, False, False)
         End Try
 
@@ -1343,6 +1353,7 @@ End_ConvertBDEDateToDBDate:
             oReader.Close()
             oCmd.Parameters.Clear()
             If sAllQS.Length > 0 Then
+                If g_DatabaseType = DB_TYPE.ORACLE Then sAllQS = "BEGIN" & vbCrLf & sAllQS & "END;"
                 oCmd.CommandText = sAllQS
                 oCmd.ExecuteNonQuery()
                 sStep = "Delete where upd_Flag = 1 DONE"
@@ -1376,19 +1387,19 @@ End_ConvertBDEDateToDBDate:
         Try
             oCmd = g_Connection.CreateCommand()
             If g_CurrentAppln = 4009 Then
-                sDate = DateTime.UtcNow.ToString("yyyy-MM-dd HH:mm:ss")
+                sDate = DateTime.UtcNow.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
             Else
-                sDate = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
+                sDate = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
             End If
             sStep = "date converted to UTC"
 
             If (g_DatabaseType = DB_TYPE.ORACLE) Then
                 sDate = "to_date('" & sDate & "','yyyy-mm-dd hh24:mi:ss')"
-                sDate2 = "to_date('" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd hh24:mi:ss')"
+                sDate2 = "to_date('" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "','yyyy-mm-dd hh24:mi:ss')"
 
             Else
                 sDate = "'" & sDate & "'"
-                sDate2 = "'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+                sDate2 = "'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
             End If
             If getControlAreaAttribute("eventAction") = "list" Then
                 sSql = "Update tstables Set lutm = " & sDate & ", LastPL = " & sDate2

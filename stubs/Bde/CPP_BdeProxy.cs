@@ -1,6 +1,7 @@
 // Stand-in for the native BDE runtime behind com.solralio.bdeimpl.CPP_BdeProxy (one business data
 // entity: its values, components and complex values), the bridge exceptions and CPP_Logger. The
-// back-end server cannot be had; this keeps everything in memory, with no facet checks.
+// back-end server cannot be had; this keeps everything in memory, and checks only the length and
+// enumeration facets.
 using System;
 using System.Collections.Generic;
 using System.Text;
@@ -11,6 +12,8 @@ public partial class CPP_BdeProxy
 {
   private string m_name;
   private SortedDictionary<string, string> m_values = new SortedDictionary<string, string>(StringComparer.Ordinal);
+  // The facets ("maxLength:15", "enumeration:yes", ...) of the values written with their type.
+  private Dictionary<string, System.Array> m_facets = new Dictionary<string, System.Array>(StringComparer.Ordinal);
   private SortedDictionary<string, CPP_BdeProxy> m_complexValues = new SortedDictionary<string, CPP_BdeProxy>(StringComparer.Ordinal);
   // Components by their BDE name, which is also their path in the parent's meta data.
   private SortedDictionary<string, List<CPP_BdeProxy>> m_components = new SortedDictionary<string, List<CPP_BdeProxy>>(StringComparer.Ordinal);
@@ -104,14 +107,47 @@ public partial class CPP_BdeProxy
   public void setValue(string path, string type, System.Array facets, string value)
   {
     setValue(path, value);
+    m_facets[path] = facets;
   }
 
+  /// <summary>
+  /// An untyped write: the value carries no facets.
+  /// </summary>
   public void setValue(string path, string value)
   {
     if (value == null)
       m_values.Remove(checkPath(path));
     else
       m_values[checkPath(path)] = value;
+    m_facets.Remove(path);
+  }
+
+  /// <summary>
+  /// The first value that breaks a length or enumeration facet of its typed write, or null; the
+  /// back end checks them when an action sends the entity.
+  /// </summary>
+  internal string facetError()
+  {
+    foreach (KeyValuePair<string, System.Array> typed in m_facets)
+    {
+      string value;
+      if (!m_values.TryGetValue(typed.Key, out value))
+        continue;
+      List<string> enumeration = new List<string>();
+      foreach (string facet in typed.Value)
+      {
+        int limit;
+        int.TryParse(facet.Substring(facet.IndexOf(':') + 1), out limit);
+        if (facet.StartsWith("enumeration:", StringComparison.Ordinal))
+          enumeration.Add(facet.Substring("enumeration:".Length));
+        else if (facet.StartsWith("maxLength:", StringComparison.Ordinal) && value.Length > limit
+                 || facet.StartsWith("minLength:", StringComparison.Ordinal) && value.Length < limit)
+          return typed.Key + " " + value + " breaks " + facet;
+      }
+      if (enumeration.Count > 0 && !enumeration.Contains(value))
+        return typed.Key + " " + value + " is none of " + string.Join(", ", enumeration);
+    }
+    return null;
   }
 
   public bool hasValue(string path)

@@ -76,6 +76,9 @@ public partial class CPP_BdeProxyManager
   public bool supportsReferentialIntegrity() { check(); return false; }
   public void automaticReferences(bool automatic) { check(); m_automaticReferences = automatic; }
   public void addToUserSession(CPP_UserSession us) { check(); m_userSession = us; }
+  // With no references kept, these check the manager and the entity's type.
+  public void createReference(CPP_BdeProxy bde) { lock (s_store) find(bde, false); }
+  public void deleteReference(CPP_BdeProxy bde) { lock (s_store) find(bde, false); }
 
   public string getSpecificControlAttribute(int index)
   {
@@ -107,6 +110,7 @@ public partial class CPP_BdeProxyManager
     {
       if (find(bde, false) >= 0)
         throw error(bde, "AlreadyExists", " already exists");
+      checkFacets(bde);
       CPP_BdeProxy created = bde.Copy();
       apply(created, bde);
       entities().Add(created);
@@ -119,6 +123,7 @@ public partial class CPP_BdeProxyManager
     lock (s_store)
     {
       int i = find(bde, true);
+      checkFacets(bde);
       CPP_BdeProxy changed = entities()[i].Copy();
       changed.Merge(bde);
       apply(changed, bde);
@@ -202,6 +207,8 @@ public partial class CPP_BdeProxyManager
       CPP_BdeProxy component = action.Value;
       List<CPP_BdeProxy> list = stored.Components(component.Name);
       int i = find(list, component);
+      if (action.Key != "delete")
+        checkFacets(component);
       if (action.Key == "create")
       {
         if (i >= 0)
@@ -221,6 +228,16 @@ public partial class CPP_BdeProxyManager
         list.RemoveAt(i);
     }
     given.Pending.Clear();
+  }
+
+  /// <summary>
+  /// A value the entity sends that breaks a facet of its typed write is a result exception.
+  /// </summary>
+  private void checkFacets(CPP_BdeProxy bde)
+  {
+    string fault = bde.facetError();
+    if (fault != null)
+      throw error(bde, "InvalidValue", ": " + fault);
   }
 
   private CPP_BdeResultException error(CPP_BdeProxy bde, string code, string text)

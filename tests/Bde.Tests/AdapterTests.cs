@@ -78,6 +78,28 @@ namespace Bde.Tests
     }
 
     [Fact]
+    public void ValueLongerThanItsMaxLengthIsRefused()
+    {
+      TestItemManager manager = TestItemManager.For("FacetTest");
+      Assert.Equal("InvalidValue", Assert.Throws<BdeResultException>(
+        () => manager.Create(Item("FacetTest", "ELEVEN-LONG", "n", 1, 1))).GetBdeMessage().GetMessageCode());
+      Assert.Throws<BdeResultException>(() => manager.Show("ELEVEN-LONG"));
+    }
+
+    [Fact]
+    public void CreateAndDeleteReferenceLeaveTheManagerOpen()
+    {
+      TestItemManager manager = TestItemManager.For("ReferenceTest");
+      TestItem item = Item("ReferenceTest", "R1", "linked", 1, 1);
+      manager.AutomaticReferences(false);
+      manager.Create(item);
+      manager.CreateReference(item);
+      Assert.Equal("linked", manager.Show("R1").Get(TestItem.NAME));
+      manager.DeleteReference(item);
+      Assert.Equal("linked", manager.Show("R1").Get(TestItem.NAME));
+    }
+
+    [Fact]
     public void CallsAfterCloseFailWithCommunicationException()
     {
       TestItemManager manager = TestItemManager.For("CloseTest");

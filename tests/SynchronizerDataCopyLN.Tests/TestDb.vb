@@ -49,9 +49,9 @@ Friend Module TestDb
         Return oKeys
     End Function
 
-    Friend Function Msg(ByVal sAction As String, ByVal sRecords As String, Optional ByVal sMore As String = "") As XmlDocument
+    Friend Function Msg(ByVal sAction As String, ByVal sRecords As String, Optional ByVal sMore As String = "", Optional ByVal sEntity As String = "Item") As XmlDocument
         Dim oDoc As New XmlDocument()
-        oDoc.LoadXml("<root><ControlArea><eventEntity>Item</eventEntity><eventAction>" & sAction & "</eventAction>" & sMore &
+        oDoc.LoadXml("<root><ControlArea><eventEntity>" & sEntity & "</eventEntity><eventAction>" & sAction & "</eventAction>" & sMore &
                      "</ControlArea><DataArea>" & sRecords & "</DataArea></root>")
         Return oDoc
     End Function

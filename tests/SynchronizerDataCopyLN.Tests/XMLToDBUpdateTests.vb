@@ -48,6 +48,12 @@ Public Class XMLToDBUpdateTests
     End Sub
 
     <Fact>
+    Public Sub Initalize_ClosesTheConnectionsItOpensForEnums()
+        Start()
+        Assert.Equal("1", Rows("SELECT COUNT(*) FROM information_schema.PROCESSLIST WHERE USER = 'sync_tester'"))
+    End Sub
+
+    <Fact>
     Public Sub UpdateDatabseFromXML_CreatesChangesAndDeletesRows()
         Dim oSync = Start()
         Assert.True(oSync.UpdateDatabseFromXML(Msg("create", Bolt)))
@@ -95,6 +101,43 @@ Public Class XMLToDBUpdateTests
     End Sub
 
     <Fact>
+    Public Sub UpdateDatabseFromXML_KeepsQuotesInTextOfOtherTypes()
+        Dim oSync = Start()
+        Assert.True(oSync.UpdateDatabseFromXML(Msg("create", "<Item actionType='create'><code>A1</code><note>O'Brien</note></Item>")))
+        Assert.Equal("A1|O'Brien", Rows("SELECT ITEM, NOTE FROM ITEMS"))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateDatabseFromXML_KeepsQuotesInTheCalendarCode()
+        Dim oSync = Start()
+        Assert.True(oSync.UpdateDatabseFromXML(Msg("create", "<Calendar_v2 actionType='create'><calendarCode>CAL00001O'Brien</calendarCode>" &
+                                                             "<CalendarDay><hours>8</hours></CalendarDay></Calendar_v2>", , "Calendar_v2")))
+        Assert.Equal("CAL00001|O'Brien|8", Rows("SELECT CCAL, ract, HRS FROM CALENDARDAYS"))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateDatabseFromXML_PeriodsWithoutYearsKeepTheirMonthsAndDays()
+        Dim oSync = Start()
+        Assert.True(oSync.UpdateDatabseFromXML(Msg("create", "<Item actionType='create'><code>A1</code><leadTime>P2DT3H30M</leadTime></Item>" &
+                                                             "<Item actionType='create'><code>B2</code><leadTime>P1M</leadTime></Item>")))
+        Assert.Equal("A1|51.50;B2|720.00", Rows("SELECT ITEM, LDTM FROM ITEMS ORDER BY ITEM"))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateDatabseFromXML_WritesDatesAndPeriodsTheSameInAnyCulture()
+        Dim oSync = Start()
+        Dim oCulture = Threading.Thread.CurrentThread.CurrentCulture
+        ' Finnish writes times with "." and decimals with ",".
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fi-FI")
+        Try
+            Assert.True(oSync.UpdateDatabseFromXML(Msg("create", Bolt)))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = oCulture
+        End Try
+        Assert.Equal("2024-05-01 10:30:00|51.50", Rows("SELECT CRDT, LDTM FROM ITEMS"))
+    End Sub
+
+    <Fact>
     Public Sub UpdateDatabseFromXML_AnswersFalseWhenTheDatabaseRefuses()
         Dim oSync = Start()
         Rows("DROP TABLE ITEMLINES")
@@ -111,6 +154,17 @@ Public Class XMLToDBUpdateTests
         Assert.Equal("A1", oDoc.SelectSingleNode("/VOMasterData/ITEMS/ITEM[@STATUS='I']/@ITEM").Value)
         Assert.Equal("Bolt", oDoc.SelectSingleNode("/VOMasterData/ITEMS/DSCA").InnerText)
         Assert.Single(Directory.GetFiles(WebDir, "ITEMLINES-*.xml"))
+    End Sub
+
+    <Fact>
+    Public Sub MobileService_ChangeDataXmlCarriesTheDatabasesCompanyNumber()
+        Dim oSync = Start("4009")
+        Assert.True(oSync.UpdateDatabseFromXML(Msg("create", Bolt)))
+        For Each sTable In {"ITEMS", "ITEMLINES"}
+            Dim oDoc As New XmlDocument()
+            oDoc.Load(Directory.GetFiles(WebDir, sTable & "-*.xml").Single())
+            Assert.Equal("42", oDoc.DocumentElement.GetAttribute("COMP"))
+        Next
     End Sub
 
     <Fact>

@@ -229,27 +229,34 @@ Public Class ConfigurationSelectorTests
     <Fact>
     Public Sub Rename_RenamesTheFileAndRefreshKeepsItSelected()
         PrepareProgramDir(SssFile("a.sss", Config("1028", "a")), SssFile("b.sss", Config("1028", "b")))
-        Dim sSelected As String = "", sCurrent As String = ""
+        Dim sSelected As String = "", sCurrent As String = "", sAfterFailure As String = ""
 
         Dim messages = WithMainWindow(
             Sub(main)
+                Dim rename = Sub(sName As String)
+                                 main.mnuRename.PerformClick()
+                                 ' Mono's ListView keeps its edit box in its inner item control.
+                                 Dim items As Object = GetType(ListView).GetField("item_control", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main.LVConfig)
+                                 Dim edit = DirectCast(items.GetType().GetField("edit_text_box", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(items), TextBox)
+                                 edit.Text = sName
+                                 ' Enter ends the in-place edit, as a user's key press does.
+                                 edit.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(edit, {New KeyEventArgs(Keys.Enter)})
+                             End Sub
                 SelectFiles(main, "b.sss")
-                main.mnuRename.PerformClick()
-                ' Mono's ListView keeps its edit box in its inner item control.
-                Dim items As Object = GetType(ListView).GetField("item_control", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main.LVConfig)
-                Dim edit = DirectCast(items.GetType().GetField("edit_text_box", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(items), TextBox)
-                edit.Text = "renamed"
-                ' Enter ends the in-place edit, as a user's key press does.
-                edit.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(edit, {New KeyEventArgs(Keys.Enter)})
+                rename("renamed")
                 main.mnuRefresh.PerformClick()
                 sSelected = String.Join(",", main.LVConfig.SelectedItems.Cast(Of ListViewItem)().Select(Function(i) i.Text))
                 sCurrent = iBSSConfig.strConfigFileNameWithPath
+                ' A rename onto an existing file fails, and the item keeps its name.
+                rename("a")
+                sAfterFailure = String.Join(",", main.LVConfig.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
             End Sub)
 
-        Assert.Empty(messages)
+        Assert.Equal(1, messages.Count)
         Assert.Equal({"a.sss", "renamed.sss"}, Directory.GetFiles(LibDir).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
         Assert.Equal("renamed.sss", sSelected)
         Assert.Equal(ProgramDir & "\lib\renamed.sss", sCurrent)
+        Assert.Equal("a.sss,renamed.sss", sAfterFailure)
     End Sub
 
     <Fact>

@@ -16,23 +16,24 @@ Public Class MergeAndSplitTests
     <Fact>
     Public Sub RunServerConsole_OnAMergedFile_SplitsItStartsTheJavaServerAndADispatcherForEachPublisher()
         CreateDatabase("ibss_sms", 6, "(0,'4009','PUB1','BCA')", "(1,'4009','PUB2','BCB')", "(2,'4009','','BCX')")
-        CreateDatabase("ibss_ss", 6, "(0,'1028','PUB1','BCC')", "(1,'1028','PUB1','BCD')", "(2,'1028','PUB3','BCE')", "(3,'1028',NULL,'BCY')")
-        PrepareProgramDir(SssFile("mns.sss", Merged()))
+        ' A padded publisher is the same publisher; a consumer whose name is part of another's still counts.
+        CreateDatabase("ibss_ss", 6, "(0,'1028','PUB1','BCC')", "(1,'1028','PUB1 ','BCD')", "(2,'1028','PUB3','BCE')", "(3,'1028',NULL,'BCY')", "(4,'1028','PUB2','BC')")
+        PrepareProgramDir(SssFile("m ns.sss", Merged()))
 
         Dim messages = WithMainWindow(
             Sub(main)
-                SelectFiles(main, "mns.sss")
+                SelectFiles(main, "m ns.sss")
                 main.mnuExecute.PerformClick()
             End Sub)
 
         Assert.Empty(messages)
-        Dim sFile As String = ProgramDir & "\lib\mns.sss"
+        Dim sFile As String = """" & ProgramDir & "\lib\m ns.sss"""
         Assert.Equal({"/F " & sFile & " /C SMS", "/F " & sFile & " /C SS"}, Recorded(Path.Combine(ProgramDir, "iBSrvSyn.log"), 2).OrderBy(Function(s) s).ToArray())
         ' Passwords decoded; the Oracle SS part passes the TNS name that the driver reports.
         Assert.Equal({"4009;ibss_sms;ibss_user;pw;1 1028;localhost;ibss_user;pw;2"}, Recorded(Path.Combine(ProgramDir, "RunServer.log"), 1))
         Dim oaDir As String = Path.Combine(ProgramDir, "OAComponents")
         Assert.Equal({"PUB1", "PUB2", "PUB3"}, Directory.GetDirectories(oaDir).Select(Function(d) Path.GetFileName(d)).OrderBy(Function(d) d).ToArray())
-        For Each pub In {"PUB1:BCA;BCC;BCD", "PUB2:BCB", "PUB3:BCE"}
+        For Each pub In {"PUB1:BCA;BCC;BCD", "PUB2:BC;BCB", "PUB3:BCE"}
             Dim sPub As String = pub.Split(":"c)(0), sDir As String = Path.Combine(oaDir, sPub)
             Dim props As String() = Lines(Path.Combine(sDir, "eventdispatcher.properties"))
             Assert.Contains("publisher=" & sPub, props)
@@ -108,6 +109,7 @@ Public Class MergeAndSplitTests
                                                    loaded = edit.txtdsn_MS.Text & " " & edit.txtdsn_SS.Text & " " & edit.txtpassword_MS.Text & " " & edit.txtwebdirectory.Text
                                                    edit.txtdsn_SS.Text = "ibss_other"
                                                    edit.txtconnection_SS.Text = "NEWBC"
+                                                   edit.ChkAutoLogin.Checked = False
                                                    edit.bOk.PerformClick()
                                                End Sub}}
 
@@ -125,6 +127,8 @@ Public Class MergeAndSplitTests
         Assert.Contains("dsn=ibss_other", sSS)
         Assert.Contains("owbuscomponent=NEWBC", sSS)
         Assert.Contains("ldbp=2", sSS)
+        Assert.Contains("autologin=0", sSS)
+        Assert.Contains("autologin=0", sSMS)
         Assert.Contains("dsn=ibss_sms", sSMS)
         Assert.Contains("password=" & DbPasswordInFile, sSMS)
         Assert.Contains("mns=1", sSMS)
@@ -135,7 +139,7 @@ Public Class MergeAndSplitTests
     Public Sub Edit_RefusesAMissingWebDirectoryOrBusComponent()
         PrepareProgramDir(SssFile("mns.sss", Merged()))
         Dim sBefore As String = File.ReadAllText(Path.Combine(LibDir, "mns.sss"))
-        Dim messages As New List(Of String)
+        Dim messages As New List(Of String), stillOpen As New List(Of Boolean)
         For Each change As Action(Of iBSSConfig.frmEditConfigurationMergeSplit) In {
                 Sub(e) e.txtwebdirectory.Text = "",
                 Sub(e) e.txtwebdirectory.Text = Path.Combine(ProgramDir, "no such folder"),
@@ -144,6 +148,8 @@ Public Class MergeAndSplitTests
                 {"frmEditConfigurationMergeSplit", Sub(f)
                                                        change(DirectCast(f, iBSSConfig.frmEditConfigurationMergeSplit))
                                                        DirectCast(f, iBSSConfig.frmEditConfigurationMergeSplit).bOk.PerformClick()
+                                                       stillOpen.Add(f.Visible)
+                                                       f.Close()
                                                    End Sub}}
             messages.AddRange(WithMainWindow(
                 Sub(main)
@@ -153,6 +159,33 @@ Public Class MergeAndSplitTests
         Next
 
         Assert.Equal({iBSSConfig.GetI18NString("SLBL0494"), iBSSConfig.GetI18NString("SLBL0498"), "Please fill valid data in Galravio tab"}, messages)
+        Assert.Equal({True, True, True}, stillOpen)
         Assert.Equal(sBefore, File.ReadAllText(Path.Combine(LibDir, "mns.sss")))
+    End Sub
+
+    <Fact>
+    Public Sub Edit_CancelledFolderBrowserLeavesAnEmptyFolderEmpty()
+        PrepareProgramDir(SssFile("mns.sss", Merged()))
+        Dim folders As String = Nothing
+        Dim answers As New Dictionary(Of String, Action(Of Form)) From {
+            {"DialogForm", Sub(f) f.Close()},
+            {"frmEditConfigurationMergeSplit", Sub(f)
+                                                   Dim edit = DirectCast(f, iBSSConfig.frmEditConfigurationMergeSplit)
+                                                   For Each pair In {({edit.txtwebdirectory, edit.cmdBrowse2}), ({edit.txtLogpath_MS, edit.BtnBrowseLog_MS}), ({edit.txtLogpath_SS, edit.BtnBrowseLog_SS})}
+                                                       pair(0).Text = ""
+                                                       DirectCast(pair(1), Button).PerformClick()
+                                                       folders &= "[" & pair(0).Text & "]"
+                                                   Next
+                                                   f.Close()
+                                               End Sub}}
+
+        Dim messages = WithMainWindow(
+            Sub(main)
+                SelectFiles(main, "mns.sss")
+                main.mnuUpdate.PerformClick()
+            End Sub, answers)
+
+        Assert.Empty(messages)
+        Assert.Equal("[][][]", folders)
     End Sub
 End Class

@@ -7,7 +7,7 @@ Public Class RunServerTests
 
     <Fact>
     Public Sub RunServerConsole_StartsTheSynchronizerWithTheSelectedFile_FromMenuToolbarAndDoubleClick()
-        PrepareProgramDir(SssFile("plain.sss", Config("1028", "ibss_ss")))
+        PrepareProgramDir(SssFile("plain run.sss", Config("1028", "ibss_ss")))
 
         Dim messages = WithMainWindow(
             Sub(main)
@@ -17,7 +17,8 @@ Public Class RunServerTests
             End Sub)
 
         Assert.Empty(messages)
-        Dim sExpected As String = "/F " & ProgramDir & "\lib\plain.sss"
+        ' The file's name holds a space and reaches the server as one argument.
+        Dim sExpected As String = "/F """ & ProgramDir & "\lib\plain run.sss"""
         Assert.Equal({sExpected, sExpected, sExpected}, Recorded(Path.Combine(ProgramDir, "iBSrvSyn.log"), 3))
     End Sub
 

@@ -137,6 +137,8 @@ Friend Module RunTestKit
                                     Sub()
                                         Try
                                             answer(f)
+                                            ' A form the answer closed is answered again when it shows again.
+                                            If Not f.Visible Then answered.Remove(f)
                                         Catch ex As Exception
                                             failure = ex
                                             f.Close()

@@ -1,6 +1,7 @@
 ' Stand-in for iBSrvSyn.exe, the synchronizer server ("/F <file>", or "/F <file> /C SMS|SS" to
-' split a merge-and-split file). It appends the arguments it was started with, one run a line,
-' to iBSrvSyn.log beside itself, so that a run can be checked; it does none of the server's work.
+' split a merge-and-split file). It appends the arguments it was started with, one run a line
+' and an argument that holds a space in quotes, to iBSrvSyn.log beside itself, so that a run
+' can be checked; it does none of the server's work.
 Imports System.IO
 
 Module iBSrvSyn
@@ -10,7 +11,7 @@ Module iBSrvSyn
         For i As Integer = 1 To 200
             Try
                 Using New FileStream(sLog & ".lock", FileMode.CreateNew)
-                    File.AppendAllText(sLog, String.Join(" ", args) & vbLf)
+                    File.AppendAllText(sLog, String.Join(" ", args.Select(Function(a) If(a.Contains(" "), """" & a & """", a))) & vbLf)
                 End Using
                 File.Delete(sLog & ".lock")
                 Exit For

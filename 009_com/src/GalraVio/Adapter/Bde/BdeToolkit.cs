@@ -10,15 +10,18 @@ namespace GalraVio.Adapter.Bde
     public abstract class BdeToolkit
     {
         /// <summary>
-        /// Creation is lazy and unsynchronised. Concurrent first calls can each build a separate
-        /// Toolkit, each with its own native toolkit.
+        /// Creation is lazy, under s_lock, so concurrent first calls share one Toolkit and its
+        /// native toolkit.
         /// </summary>
         private static BdeToolkit s_defaultToolkit = null;
+        private static readonly object s_lock = new object();
         
         public static BdeToolkit GetDefaultToolkit()
         {
-            if (s_defaultToolkit == null) {
-                s_defaultToolkit = new Toolkit();
+            lock (s_lock) {
+                if (s_defaultToolkit == null) {
+                    s_defaultToolkit = new Toolkit();
+                }
             }
             return s_defaultToolkit;
         }

@@ -392,30 +392,26 @@ namespace GalraVio.Adapter.BdeImpl
         }
 
         /**
-         * Closes the manager; the given bde is not used.
+         * Creates the reference of the given bde.
          * @throws BDEException.
          */
         public void CreateReference(BusinessDataEntity bde)
         {
-            // Calls the same native close as Close, so this closes the manager and does not touch
-            // any reference.
             try {
-                m_impl.close();
+                m_impl.createReference(bde.getImpl());
             }catch(Exception cppException){
                 BdeException.reThrow(cppException);
             }
         }         
 
         /**
-         * Closes the manager; the given bde is not used.
+         * Deletes the reference of the given bde.
          * @throws BDEException.
          */
         public void DeleteReference(BusinessDataEntity bde)
         {
-            // Calls the same native close as Close, so this closes the manager and does not touch
-            // any reference.
             try {
-                m_impl.close();
+                m_impl.deleteReference(bde.getImpl());
             }catch(Exception cppException){
                 BdeException.reThrow(cppException);
             }

@@ -116,7 +116,7 @@ namespace GalraVio.Adapter.BdeImpl
     /// </summary>
     public override System.String ToString()
     {
-      System.String resultText;
+      System.String resultText = null;
       try
       {
         resultText = GetMessageText();
@@ -132,8 +132,9 @@ namespace GalraVio.Adapter.BdeImpl
       }
       catch(System.Exception)
       {
-        // Any failure, including a missing text, yields this fixed string instead of an exception.
-        return "Message does not contain messageText";
+        // A failing detail keeps the text already built; a failure before the text was read
+        // yields this fixed string instead of an exception.
+        return resultText ?? "Message does not contain messageText";
       }
       return resultText;
     }

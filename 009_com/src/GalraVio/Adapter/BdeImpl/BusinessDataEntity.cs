@@ -363,12 +363,11 @@ namespace GalraVio.Adapter.BdeImpl
           }
           facets = new System.Array[list.Count];
           facets = list.ToArray();
-          // With facets, the typed setValue is called and then the plain setValue below still runs
-          // as well.
+          // With facets, only the typed setValue writes the value.
           m_impl.setValue(path, getMetaData(iMetaIndex, ITEM_TYPE), facets, value);
         }
-        // Runs whether or not facets were found.
-        m_impl.setValue(path, value);
+        else
+          m_impl.setValue(path, value);
       }
       catch (System.Exception exc)
       {

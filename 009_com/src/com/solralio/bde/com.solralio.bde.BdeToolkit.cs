@@ -11,10 +11,11 @@ namespace com.solralio.bde
 	{
 		
 		/// <summary>
-		/// The default toolkit is created lazily without any locking. Two threads that call it for
-		/// the first time at once can each build a Toolkit.
+		/// The default toolkit is created lazily under s_lock, so threads that call it for the
+		/// first time at once share one Toolkit.
 		/// </summary>
 		private static BdeToolkit s_defaultToolkit = null;
+		private static readonly object s_lock = new object();
 		public abstract IUserSession createUserSession(string sUser, string sPassword);
 		public abstract IUserSession createUserSession();
 		public abstract IBdeFilter createBdeFilter();
@@ -27,8 +28,9 @@ namespace com.solralio.bde
 		/// </summary>
 		public static BdeToolkit getDefaultToolkit()
 		{
-			if (s_defaultToolkit == null)
-				s_defaultToolkit = new Toolkit();
+			lock (s_lock)
+				if (s_defaultToolkit == null)
+					s_defaultToolkit = new Toolkit();
 
 			return s_defaultToolkit;
 		}

@@ -190,7 +190,7 @@ namespace com.solralio.bdeimpl
 	/// </returns>
 		public override System.String toString()
 		{
-			System.String returnValue;
+			System.String returnValue = null;
 			try
 			{
 				// Builds "text: detail1: detail2", with each detail's own toString added in
@@ -208,9 +208,10 @@ namespace com.solralio.bdeimpl
 			}
 			catch (System.Exception e)
 			{
-				// Any failure, including a missing text or a failing detail, replaces the whole
-				// result with this fixed text; the text already built is discarded.
-				returnValue = "Message does not contain messageText";
+				// A failing detail keeps the text already built; only a failure before the text
+				// was read gives this fixed text.
+				if (returnValue == null)
+					returnValue = "Message does not contain messageText";
 			}
 			return returnValue;
 		}

@@ -361,7 +361,8 @@ namespace com.solralio.bdeimpl
 					// the native side can check them.
 					m_impl.setValue(metaData, getMetaData(iMetaIndex, ITEM_TYPE), facetArray, value);
 				}
-				m_impl.setValue(metaData, value);
+				else
+					m_impl.setValue(metaData, value);
 			}
 			catch (System.Exception ex)
 			{
@@ -380,9 +381,9 @@ namespace com.solralio.bdeimpl
 		}
 		protected void setDateTimeValue(int iMetaIndex, System.DateTime value)
 		{
-			// A 12-hour clock with an AM or PM marker, for example "2000-01-02 01:05:00 PM". The
-			// tt part depends on the current culture.
-			setStringValue(iMetaIndex, value.ToString("yyyy-MM-dd hh:mm:ss tt"));
+			// A 24-hour clock, for example "2000-01-02 13:05:00", which getDateTimeValue reads back
+			// under the same culture.
+			setStringValue(iMetaIndex, value.ToString("yyyy-MM-dd HH:mm:ss"));
 		}
 		[return: MarshalAs(UnmanagedType.U1)]
 		protected System.Boolean hasValue(int iMetaIndex)

@@ -28,14 +28,16 @@ namespace com.solralio.bdeimpl
 
 			try
 			{
-				BdeFilter.ComparisonExpression ce1, ce2;
-				// Only ComparisonExpression operands reach the native call. A LogicalExpression or
-				// AttributeComparisonExpression operand becomes null after the cast, and getImpl
-				// then throws NullReferenceException. Because of this, logical expressions cannot
-				// be nested, and attribute comparisons cannot be combined.
-				ce1 = ice1 as BdeFilter.ComparisonExpression;
-				ce2 = ice2 as BdeFilter.ComparisonExpression;
-				result = new LogicalExpression(m_impl.createLogicalExpression(oper, ce1.getImpl(), ce2.getImpl()));
+				// Each operand reaches the native call as its own kind of expression; one of no
+				// known kind, such as null, goes as null.
+				GalraVio.Adapter.Bde.CPP_BdeFilter.CPP_Expression exp1 = null, exp2 = null;
+				if (ice1 is BdeFilter.LogicalExpression) exp1 = ((BdeFilter.LogicalExpression) ice1).getImpl();
+				if (ice1 is BdeFilter.ComparisonExpression) exp1 = ((BdeFilter.ComparisonExpression) ice1).getImpl();
+				if (ice1 is BdeFilter.AttributeComparisonExpression) exp1 = ((BdeFilter.AttributeComparisonExpression) ice1).getImpl();
+				if (ice2 is BdeFilter.LogicalExpression) exp2 = ((BdeFilter.LogicalExpression) ice2).getImpl();
+				if (ice2 is BdeFilter.ComparisonExpression) exp2 = ((BdeFilter.ComparisonExpression) ice2).getImpl();
+				if (ice2 is BdeFilter.AttributeComparisonExpression) exp2 = ((BdeFilter.AttributeComparisonExpression) ice2).getImpl();
+				result = new LogicalExpression(m_impl.createLogicalExpression(oper, exp1, exp2));
 			}
 			catch (Exception ex)
 			{
@@ -91,9 +93,8 @@ namespace com.solralio.bdeimpl
 
 		public override void setExpression(IBdeFilterExpression expression)
 		{
-			// If the expression is neither a LogicalExpression nor a ComparisonExpression, such as
-			// an AttributeComparisonExpression or null, cpp stays null. The native filter then
-			// receives null.
+			// If the expression is of no known kind, such as null, cpp stays null. The native
+			// filter then receives null.
 			GalraVio.Adapter.Bde.CPP_BdeFilter.CPP_Expression cpp = null;
 
 			if (expression is BdeFilter.LogicalExpression)
@@ -101,11 +102,16 @@ namespace com.solralio.bdeimpl
 				cpp = ((BdeFilter.LogicalExpression) expression).getImpl();
 			}
 
-			// A ComparisonExpression is not a LogicalExpression, so at most one of these two
-			// branches assigns a value.
+			// No expression is of two of these kinds, so at most one of these branches assigns a
+			// value.
 			if (expression is BdeFilter.ComparisonExpression)
 			{
 				cpp = ((BdeFilter.ComparisonExpression) expression).getImpl();
+			}
+
+			if (expression is BdeFilter.AttributeComparisonExpression)
+			{
+				cpp = ((BdeFilter.AttributeComparisonExpression) expression).getImpl();
 			}
 
 

@@ -268,13 +268,13 @@ namespace com.solralio.bdeimpl
 
 
 		/// <summary>
-		/// The bde argument is not used here. The only call made is close on the native manager.
+		/// Creates the reference of the given bde.
 		/// </summary>
 		public void createReference(BusinessDataEntity bde)
 		{		
 			try
 			{
-				m_impl.close();
+				m_impl.createReference(bde.getImpl());
 			}
 			catch (Exception ex)
 			{
@@ -283,13 +283,13 @@ namespace com.solralio.bdeimpl
 		}
 
 		/// <summary>
-		/// As in createReference, the bde argument is not used and the call is close.
+		/// Deletes the reference of the given bde.
 		/// </summary>
 		public void deleteReference(BusinessDataEntity bde)
 		{		
 			try
 			{
-				m_impl.close();
+				m_impl.deleteReference(bde.getImpl());
 			}
 			catch (Exception ex)
 			{
