@@ -173,7 +173,6 @@ ErrorHandler:
 
     Dim config_name As String
     Dim fsoStream As IO.StreamWriter
-    Dim functionReturnValue
 
 
     config_name = My.Application.Info.DirectoryPath & "\lib\" & PC.database & "_" & PC.SatelliteAppln & strConfigFileExtn

@@ -13,6 +13,15 @@ Public Class MergeAndSplitTests
         Return System.IO.File.ReadAllLines(file).Where(Function(l) l <> "").ToArray()
     End Function
 
+    ''' <summary>Opens the merged file mns.sss in its editor, answered by answers.</summary>
+    Private Shared Function EditMerged(ByVal answers As Dictionary(Of String, Action(Of Form))) As List(Of String)
+        Return WithMainWindow(
+            Sub(main)
+                SelectFiles(main, "mns.sss")
+                main.mnuUpdate.PerformClick()
+            End Sub, answers)
+    End Function
+
     <Fact>
     Public Sub RunServerConsole_OnAMergedFile_SplitsItStartsTheJavaServerAndADispatcherForEachPublisher()
         CreateDatabase("ibss_sms", 6, "(0,'4009','PUB1','BCA')", "(1,'4009','PUB2','BCB')", "(2,'4009','','BCX')")
@@ -113,11 +122,7 @@ Public Class MergeAndSplitTests
                                                    edit.bOk.PerformClick()
                                                End Sub}}
 
-        Dim messages = WithMainWindow(
-            Sub(main)
-                SelectFiles(main, "mns.sss")
-                main.mnuUpdate.PerformClick()
-            End Sub, answers)
+        Dim messages = EditMerged(answers)
 
         Assert.Empty(messages)
         Assert.Equal("ibss_sms ibss_ss pw " & ProgramDir, loaded)
@@ -151,11 +156,7 @@ Public Class MergeAndSplitTests
                                                        stillOpen.Add(f.Visible)
                                                        f.Close()
                                                    End Sub}}
-            messages.AddRange(WithMainWindow(
-                Sub(main)
-                    SelectFiles(main, "mns.sss")
-                    main.mnuUpdate.PerformClick()
-                End Sub, answers))
+            messages.AddRange(EditMerged(answers))
         Next
 
         Assert.Equal({iBSSConfig.GetI18NString("SLBL0494"), iBSSConfig.GetI18NString("SLBL0498"), "Please fill valid data in Galravio tab"}, messages)
@@ -179,11 +180,7 @@ Public Class MergeAndSplitTests
                                                    f.Close()
                                                End Sub}}
 
-        Dim messages = WithMainWindow(
-            Sub(main)
-                SelectFiles(main, "mns.sss")
-                main.mnuUpdate.PerformClick()
-            End Sub, answers)
+        Dim messages = EditMerged(answers)
 
         Assert.Empty(messages)
         Assert.Equal("[][][]", folders)
