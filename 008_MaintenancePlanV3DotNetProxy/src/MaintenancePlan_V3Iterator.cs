@@ -11,7 +11,7 @@ public class MaintenancePlan_V3Iterator : BdeIterator
     /// The cast assumes each element was built by _createBde below, which always returns a
     /// MaintenancePlan_V3.
     /// </summary>
-    public new MaintenancePlan_V3 NextElement()
+    public MaintenancePlan_V3 NextElement()
     {
 	return((MaintenancePlan_V3)(this._nextElement()));
     }

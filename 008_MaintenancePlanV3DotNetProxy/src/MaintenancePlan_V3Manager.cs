@@ -17,18 +17,18 @@ public class MaintenancePlan_V3Manager : BdeManager
     public MaintenancePlan_V3Manager() : base()
     {}
 
-    public new MaintenancePlan_V3Iterator List()
+    public MaintenancePlan_V3Iterator List()
     {
         // A limit of -1 is passed when the caller gives none.
         return((MaintenancePlan_V3Iterator)this.list(-1));
     }
     
-    public new MaintenancePlan_V3Iterator List(int maxNrOfObjects)
+    public MaintenancePlan_V3Iterator List(int maxNrOfObjects)
     {
         return((MaintenancePlan_V3Iterator)this.list(maxNrOfObjects));
     }
 
-    public new MaintenancePlan_V3 Show(string p_activityTemplateCode, string p_installationClusterCode, long p_sequenceNumber)
+    public MaintenancePlan_V3 Show(string p_activityTemplateCode, string p_installationClusterCode, long p_sequenceNumber)
     {
         // Builds a record holding only the key values and passes it as the lookup request for the
         // full record.
