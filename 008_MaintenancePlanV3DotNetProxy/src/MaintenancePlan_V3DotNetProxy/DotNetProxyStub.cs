@@ -1,5 +1,3 @@
-using MaintenancePlan_V3DotNetProxy;
-
 namespace MaintenancePlan_V3DotNetProxy {
     /// <summary>
     /// Holds no state or behaviour, it only defines a public type in this namespace.
