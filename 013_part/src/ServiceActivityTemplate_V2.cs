@@ -140,8 +140,7 @@ public class ServiceActivityTemplate_V2 : BusinessDataEntity {
     /// Identifies the line by number alone; no other field needs to be set.
     /// </summary>
     public void DeleteResourceLine(long p_resourceLineNumber) {
-        ResourceLine newBde = new ResourceLine(p_resourceLineNumber);
-        deleteComponent(newBde);
+        deleteComponent(new ResourceLine(p_resourceLineNumber));
     }
     /// <summary>
     /// Takes a line already obtained, for example from ListResourceLine, instead of building one
