@@ -6,7 +6,7 @@ public class ServiceKit_V2 : BusinessDataEntity {
   /// Row 0 holds only the entity name and each later row is one field, so a field's row number is
   /// the index its accessors pass to the base class.
   /// </summary>
-  private static new string[][] s_metaData = {
+  private static string[][] s_metaData = {
     new string[] { "ServiceKit_V2" },
     new string[] { "description", "string", "maxLength:30", "minLength:1" },
     new string[] { "serviceKitCode", "string", "maxLength:6", "minLength:1" },

@@ -10,12 +10,12 @@ public class ServiceKit_V2Manager : BdeManager {
   /// <summary>
   /// Passing -1 asks the base list for no upper limit on the number of objects.
   /// </summary>
-  public new ServiceKit_V2Iterator  List()
+  public ServiceKit_V2Iterator  List()
   {
     return (ServiceKit_V2Iterator)list(-1);
   }
 
-  public new ServiceKit_V2Iterator List(int maxNrOfObjects)
+  public ServiceKit_V2Iterator List(int maxNrOfObjects)
   {
     return (ServiceKit_V2Iterator)list(maxNrOfObjects);
   }
@@ -23,7 +23,7 @@ public class ServiceKit_V2Manager : BdeManager {
   /// <summary>
   /// Builds a key-only entity from the code and returns the matching full record.
   /// </summary>
-  public new ServiceKit_V2 Show(
+  public ServiceKit_V2 Show(
     string p_serviceKitCode
   )
   {
