@@ -14,12 +14,11 @@ public class ServiceMeasurementUnit_V2 : GalraVio.Adapter.BdeImpl.BusinessDataEn
   {
     // Row 0 holds the entity name; rows 1 and 2 describe the fields in the same order as the
     // indexes used by the accessors below, so reordering rows breaks every getter and setter.
-    string[][] metaData = {
+    ServiceMeasurementUnit_V2.s_metaData = new string[][] {
        new string[]{ "ServiceMeasurementUnit_V2" },
        new string[]{ "description", "string", "maxLength:30", "minLength:1" },
        new string[]{ "measurementUnitCode", "string", "maxLength:10", "minLength:1" },
     };
-    ServiceMeasurementUnit_V2.s_metaData = metaData;
     // Qualified names follow "EntityName.field", e.g. "ServiceMeasurementUnit_V2.description".
     ServiceMeasurementUnit_V2._ALL_ = "ServiceMeasurementUnit_V2.*";
     ServiceMeasurementUnit_V2.DESCRIPTION = "ServiceMeasurementUnit_V2.description";
