@@ -142,7 +142,7 @@ public class ServiceType_V2 : BusinessDataEntity
 	{
 		// Field rows must stay in the order of the accessor indices; inserting a row shifts every
 		// index after it.
-		String[][] _metaData = new String[][]{
+		s_metaData = new String[][]{
 new String[]{"ServiceType_V2"},
 new String[]{"availabilityTypeCode", "string", "maxLength:6"},
 new String[]{"coverageTypeCode", "string", "maxLength:3", "minLength:1"},
@@ -151,7 +151,6 @@ new String[]{"servicePriority", "string", "enumeration:emergency", "enumeration:
 new String[]{"serviceTypeCode", "string", "maxLength:3", "minLength:1"},
 		};
 
-		s_metaData = _metaData;
 		_ALL_ = "ServiceType_V2.*";
 		AVAILABILITYTYPECODE = "ServiceType_V2.availabilityTypeCode";
 		COVERAGETYPECODE = "ServiceType_V2.coverageTypeCode";
