@@ -207,7 +207,7 @@ public class InstallationCluster_V3: BusinessDataEntity
 	/// </summary>
 	public InstallationClusterLineIterator ListInstallationClusterLine ()
 	{
-	 	 return (InstallationClusterLineIterator) listComponents ((int) 35);	
+	 	 return (InstallationClusterLineIterator) listComponents (35);	
 		
 	}
 
@@ -218,7 +218,7 @@ public class InstallationCluster_V3: BusinessDataEntity
 	public InstallationClusterLine CreateInstallationClusterLine (long	p_lineNumber)
 	{
 		InstallationClusterLine aInstallationClusterLine = new InstallationClusterLine(p_lineNumber);
-		createComponent((BusinessDataEntity)aInstallationClusterLine );
+		createComponent(aInstallationClusterLine);
 		return aInstallationClusterLine;
 		
 	}
@@ -233,7 +233,7 @@ public class InstallationCluster_V3: BusinessDataEntity
 		// The line is registered with no line number. Its key has to be set before the component
 		// operation is carried out.
 		InstallationClusterLine aInstallationClusterLine = new InstallationClusterLine();
-		createComponent((BusinessDataEntity)aInstallationClusterLine );
+		createComponent(aInstallationClusterLine);
 		return aInstallationClusterLine;
 		
 	}
@@ -250,7 +250,7 @@ public class InstallationCluster_V3: BusinessDataEntity
 		// Changes are registered by line number alone. Only the fields set on the returned line
 		// are meant to be sent.
 		InstallationClusterLine aInstallationClusterLine = new InstallationClusterLine(p_lineNumber);
-		changeComponent((BusinessDataEntity)aInstallationClusterLine );
+		changeComponent(aInstallationClusterLine);
 		return aInstallationClusterLine;
 		
 	}
@@ -263,7 +263,7 @@ public class InstallationCluster_V3: BusinessDataEntity
 	public void DeleteInstallationClusterLine (long	p_lineNumber)
 	{
 		InstallationClusterLine aInstallationClusterLine = new InstallationClusterLine(p_lineNumber);
-		deleteComponent((BusinessDataEntity)aInstallationClusterLine);
+		deleteComponent(aInstallationClusterLine);
 		
 	}
 
@@ -275,133 +275,133 @@ public class InstallationCluster_V3: BusinessDataEntity
 	{ 
 		// Deletes a line object the caller already holds, for example one taken from
 		// ListInstallationClusterLine.
-		deleteExistingComponent ((BusinessDataEntity)componentToDelete);
+		deleteExistingComponent (componentToDelete);
 			
 	}
 
 
 	public string GetAdditionalInformation ()
 	{
-		return getStringValue ((int) 1);
+		return getStringValue (1);
 	}
 	public void SetAdditionalInformation (string	value)
 	{
-		setStringValue ((int) 1, value);
+		setStringValue (1, value);
 	}
 	public Boolean HasAdditionalInformation ()
 	{
-		return hasValue ((int) 1);
+		return hasValue (1);
 	}
 
 	public void UnsetAdditionalInformation()
 	{
-		unsetValue((int) 1); 	 
+		unsetValue(1); 	 
 	}
 	public string GetCalendarCode ()
 	{
-		return getStringValue ((int) 2);
+		return getStringValue (2);
 	}
 	public void SetCalendarCode (string	value)
 	{
-		setStringValue ((int) 2, value);
+		setStringValue (2, value);
 	}
 	public Boolean HasCalendarCode ()
 	{
-		return hasValue ((int) 2);
+		return hasValue (2);
 	}
 
 	public void UnsetCalendarCode()
 	{
-		unsetValue((int) 2); 	 
+		unsetValue(2); 	 
 	}
 	public string GetContactPersonCode ()
 	{
-		return getStringValue ((int) 3);
+		return getStringValue (3);
 	}
 	public void SetContactPersonCode (string	value)
 	{
-		setStringValue ((int) 3, value);
+		setStringValue (3, value);
 	}
 	public Boolean HasContactPersonCode ()
 	{
-		return hasValue ((int) 3);
+		return hasValue (3);
 	}
 
 	public void UnsetContactPersonCode()
 	{
-		unsetValue((int) 3); 	 
+		unsetValue(3); 	 
 	}
 	public string GetContactPersonName ()
 	{
-		return getStringValue ((int) 4);
+		return getStringValue (4);
 	}
 	public void SetContactPersonName (string	value)
 	{
-		setStringValue ((int) 4, value);
+		setStringValue (4, value);
 	}
 	public Boolean HasContactPersonName ()
 	{
-		return hasValue ((int) 4);
+		return hasValue (4);
 	}
 
 	public void UnsetContactPersonName()
 	{
-		unsetValue((int) 4); 	 
+		unsetValue(4); 	 
 	}
 	public string GetDescription ()
 	{
-		return getStringValue ((int) 5);
+		return getStringValue (5);
 	}
 	public void SetDescription (string	value)
 	{
-		setStringValue ((int) 5, value);
+		setStringValue (5, value);
 	}
 	public Boolean HasDescription ()
 	{
-		return hasValue ((int) 5);
+		return hasValue (5);
 	}
 
 	public void UnsetDescription()
 	{
-		unsetValue((int) 5); 	 
+		unsetValue(5); 	 
 	}
 	public string GetFirstPreferredEngineerCode ()
 	{
-		return getStringValue ((int) 6);
+		return getStringValue (6);
 	}
 	public void SetFirstPreferredEngineerCode (string	value)
 	{
-		setStringValue ((int) 6, value);
+		setStringValue (6, value);
 	}
 	public Boolean HasFirstPreferredEngineerCode ()
 	{
-		return hasValue ((int) 6);
+		return hasValue (6);
 	}
 
 	public void UnsetFirstPreferredEngineerCode()
 	{
-		unsetValue((int) 6); 	 
+		unsetValue(6); 	 
 	}
 	public string GetFirstPreferredEngineerName ()
 	{
-		return getStringValue ((int) 7);
+		return getStringValue (7);
 	}
 	public void SetFirstPreferredEngineerName (string	value)
 	{
-		setStringValue ((int) 7, value);
+		setStringValue (7, value);
 	}
 	public Boolean HasFirstPreferredEngineerName ()
 	{
-		return hasValue ((int) 7);
+		return hasValue (7);
 	}
 
 	public void UnsetFirstPreferredEngineerName()
 	{
-		unsetValue((int) 7); 	 
+		unsetValue(7); 	 
 	}
 	public string GetInstallationClusterCode ()
 	{
-		return getStringValue ((int) 8);
+		return getStringValue (8);
 	}
 	/// <summary>
 	/// No Has or Unset pair exists for the code, because it is only ever set through the
@@ -409,43 +409,43 @@ public class InstallationCluster_V3: BusinessDataEntity
 	/// </summary>
 	void setInstallationClusterCode (string	value)
 	{
-		setStringValue ((int) 8, value);
+		setStringValue (8, value);
 	}
 
 
 	public string GetInstallationClusterContractCode ()
 	{
-		return getStringValue ((int) 9);
+		return getStringValue (9);
 	}
 	public void SetInstallationClusterContractCode (string	value)
 	{
-		setStringValue ((int) 9, value);
+		setStringValue (9, value);
 	}
 	public Boolean HasInstallationClusterContractCode ()
 	{
-		return hasValue ((int) 9);
+		return hasValue (9);
 	}
 
 	public void UnsetInstallationClusterContractCode()
 	{
-		unsetValue((int) 9); 	 
+		unsetValue(9); 	 
 	}
 	public string GetInstallationClusterContractDescription ()
 	{
-		return getStringValue ((int) 10);
+		return getStringValue (10);
 	}
 	public void SetInstallationClusterContractDescription (string	value)
 	{
-		setStringValue ((int) 10, value);
+		setStringValue (10, value);
 	}
 	public Boolean HasInstallationClusterContractDescription ()
 	{
-		return hasValue ((int) 10);
+		return hasValue (10);
 	}
 
 	public void UnsetInstallationClusterContractDescription()
 	{
-		unsetValue((int) 10); 	 
+		unsetValue(10); 	 
 	}
 	/// <summary>
 	/// This field is typed "date" in the metadata and uses the date accessors. The effective-from
@@ -453,37 +453,37 @@ public class InstallationCluster_V3: BusinessDataEntity
 	/// </summary>
 	public DateTime GetInstallationClusterContractEffPeriodFrom ()
 	{
-		return getDateValue ((int) 11);
+		return getDateValue (11);
 	}
 	public void SetInstallationClusterContractEffPeriodFrom (DateTime	value)
 	{
-		setDateValue ((int) 11, value);
+		setDateValue (11, value);
 	}
 	public Boolean HasInstallationClusterContractEffPeriodFrom ()
 	{
-		return hasValue ((int) 11);
+		return hasValue (11);
 	}
 
 	public void UnsetInstallationClusterContractEffPeriodFrom()
 	{
-		unsetValue((int) 11); 	 
+		unsetValue(11); 	 
 	}
 	public DateTime GetInstallationClusterContractEffPeriodTo ()
 	{
-		return getDateValue ((int) 12);
+		return getDateValue (12);
 	}
 	public void SetInstallationClusterContractEffPeriodTo (DateTime	value)
 	{
-		setDateValue ((int) 12, value);
+		setDateValue (12, value);
 	}
 	public Boolean HasInstallationClusterContractEffPeriodTo ()
 	{
-		return hasValue ((int) 12);
+		return hasValue (12);
 	}
 
 	public void UnsetInstallationClusterContractEffPeriodTo()
 	{
-		unsetValue((int) 12); 	 
+		unsetValue(12); 	 
 	}
 	/// <summary>
 	/// Uses the dateTime accessors because row 13 is typed "dateTime", unlike the contract period
@@ -491,71 +491,71 @@ public class InstallationCluster_V3: BusinessDataEntity
 	/// </summary>
 	public DateTime GetInstallationClusterEffectivePeriodFrom ()
 	{
-		return getDateTimeValue ((int) 13);
+		return getDateTimeValue (13);
 	}
 	public void SetInstallationClusterEffectivePeriodFrom (DateTime	value)
 	{
-		setDateTimeValue ((int) 13, value);
+		setDateTimeValue (13, value);
 	}
 	public Boolean HasInstallationClusterEffectivePeriodFrom ()
 	{
-		return hasValue ((int) 13);
+		return hasValue (13);
 	}
 
 	public void UnsetInstallationClusterEffectivePeriodFrom()
 	{
-		unsetValue((int) 13); 	 
+		unsetValue(13); 	 
 	}
 	public string GetLaborRateCode ()
 	{
-		return getStringValue ((int) 14);
+		return getStringValue (14);
 	}
 	public void SetLaborRateCode (string	value)
 	{
-		setStringValue ((int) 14, value);
+		setStringValue (14, value);
 	}
 	public Boolean HasLaborRateCode ()
 	{
-		return hasValue ((int) 14);
+		return hasValue (14);
 	}
 
 	public void UnsetLaborRateCode()
 	{
-		unsetValue((int) 14); 	 
+		unsetValue(14); 	 
 	}
 	public string GetLocationAddressCode ()
 	{
-		return getStringValue ((int) 15);
+		return getStringValue (15);
 	}
 	public void SetLocationAddressCode (string	value)
 	{
-		setStringValue ((int) 15, value);
+		setStringValue (15, value);
 	}
 	public Boolean HasLocationAddressCode ()
 	{
-		return hasValue ((int) 15);
+		return hasValue (15);
 	}
 
 	public void UnsetLocationAddressCode()
 	{
-		unsetValue((int) 15); 	 
+		unsetValue(15); 	 
 	}
 	public string GetModem ()
 	{
-		return getStringValue ((int) 16);
+		return getStringValue (16);
 	}
 	public void SetModem (string	value)
 	{
-		setStringValue ((int) 16, value);
+		setStringValue (16, value);
 	}
 	public Boolean HasModem ()
 	{
-		return hasValue ((int) 16);
+		return hasValue (16);
 	}
 
 	public void UnsetModem()
 	{
-		unsetValue((int) 16); 	 
+		unsetValue(16); 	 
 	}
 	/// <summary>
 	/// The metadata allows at most two digits, so valid priorities are 0 to 99 even though a byte
@@ -563,207 +563,207 @@ public class InstallationCluster_V3: BusinessDataEntity
 	/// </summary>
 	public byte GetPriority ()
 	{
-		return getByteValue ((int) 17);
+		return getByteValue (17);
 	}
 	public void SetPriority (byte	value)
 	{
-		setByteValue ((int) 17, value);
+		setByteValue (17, value);
 	}
 	public Boolean HasPriority ()
 	{
-		return hasValue ((int) 17);
+		return hasValue (17);
 	}
 
 	public void UnsetPriority()
 	{
-		unsetValue((int) 17); 	 
+		unsetValue(17); 	 
 	}
 	public string GetResponsibleEngineerCode ()
 	{
-		return getStringValue ((int) 18);
+		return getStringValue (18);
 	}
 	public void SetResponsibleEngineerCode (string	value)
 	{
-		setStringValue ((int) 18, value);
+		setStringValue (18, value);
 	}
 	public Boolean HasResponsibleEngineerCode ()
 	{
-		return hasValue ((int) 18);
+		return hasValue (18);
 	}
 
 	public void UnsetResponsibleEngineerCode()
 	{
-		unsetValue((int) 18); 	 
+		unsetValue(18); 	 
 	}
 	public string GetSecondPreferredEngineerCode ()
 	{
-		return getStringValue ((int) 19);
+		return getStringValue (19);
 	}
 	public void SetSecondPreferredEngineerCode (string	value)
 	{
-		setStringValue ((int) 19, value);
+		setStringValue (19, value);
 	}
 	public Boolean HasSecondPreferredEngineerCode ()
 	{
-		return hasValue ((int) 19);
+		return hasValue (19);
 	}
 
 	public void UnsetSecondPreferredEngineerCode()
 	{
-		unsetValue((int) 19); 	 
+		unsetValue(19); 	 
 	}
 	public string GetServiceAreaCode ()
 	{
-		return getStringValue ((int) 20);
+		return getStringValue (20);
 	}
 	public void SetServiceAreaCode (string	value)
 	{
-		setStringValue ((int) 20, value);
+		setStringValue (20, value);
 	}
 	public Boolean HasServiceAreaCode ()
 	{
-		return hasValue ((int) 20);
+		return hasValue (20);
 	}
 
 	public void UnsetServiceAreaCode()
 	{
-		unsetValue((int) 20); 	 
+		unsetValue(20); 	 
 	}
 	public string GetServiceAreaDescription ()
 	{
-		return getStringValue ((int) 21);
+		return getStringValue (21);
 	}
 	public void SetServiceAreaDescription (string	value)
 	{
-		setStringValue ((int) 21, value);
+		setStringValue (21, value);
 	}
 	public Boolean HasServiceAreaDescription ()
 	{
-		return hasValue ((int) 21);
+		return hasValue (21);
 	}
 
 	public void UnsetServiceAreaDescription()
 	{
-		unsetValue((int) 21); 	 
+		unsetValue(21); 	 
 	}
 	public string GetServiceCenterCode ()
 	{
-		return getStringValue ((int) 22);
+		return getStringValue (22);
 	}
 	public void SetServiceCenterCode (string	value)
 	{
-		setStringValue ((int) 22, value);
+		setStringValue (22, value);
 	}
 	public Boolean HasServiceCenterCode ()
 	{
-		return hasValue ((int) 22);
+		return hasValue (22);
 	}
 
 	public void UnsetServiceCenterCode()
 	{
-		unsetValue((int) 22); 	 
+		unsetValue(22); 	 
 	}
 	public string GetServiceCenterDescription ()
 	{
-		return getStringValue ((int) 23);
+		return getStringValue (23);
 	}
 	public void SetServiceCenterDescription (string	value)
 	{
-		setStringValue ((int) 23, value);
+		setStringValue (23, value);
 	}
 	public Boolean HasServiceCenterDescription ()
 	{
-		return hasValue ((int) 23);
+		return hasValue (23);
 	}
 
 	public void UnsetServiceCenterDescription()
 	{
-		unsetValue((int) 23); 	 
+		unsetValue(23); 	 
 	}
 	public string GetServiceDistanceZoneCode ()
 	{
-		return getStringValue ((int) 24);
+		return getStringValue (24);
 	}
 	public void SetServiceDistanceZoneCode (string	value)
 	{
-		setStringValue ((int) 24, value);
+		setStringValue (24, value);
 	}
 	public Boolean HasServiceDistanceZoneCode ()
 	{
-		return hasValue ((int) 24);
+		return hasValue (24);
 	}
 
 	public void UnsetServiceDistanceZoneCode()
 	{
-		unsetValue((int) 24); 	 
+		unsetValue(24); 	 
 	}
 	public string GetSoldToAddressCode ()
 	{
-		return getStringValue ((int) 25);
+		return getStringValue (25);
 	}
 	public void SetSoldToAddressCode (string	value)
 	{
-		setStringValue ((int) 25, value);
+		setStringValue (25, value);
 	}
 	public Boolean HasSoldToAddressCode ()
 	{
-		return hasValue ((int) 25);
+		return hasValue (25);
 	}
 
 	public void UnsetSoldToAddressCode()
 	{
-		unsetValue((int) 25); 	 
+		unsetValue(25); 	 
 	}
 	public string GetSoldToBusinessPartnerCode ()
 	{
-		return getStringValue ((int) 26);
+		return getStringValue (26);
 	}
 	public void SetSoldToBusinessPartnerCode (string	value)
 	{
-		setStringValue ((int) 26, value);
+		setStringValue (26, value);
 	}
 	public Boolean HasSoldToBusinessPartnerCode ()
 	{
-		return hasValue ((int) 26);
+		return hasValue (26);
 	}
 
 	public void UnsetSoldToBusinessPartnerCode()
 	{
-		unsetValue((int) 26); 	 
+		unsetValue(26); 	 
 	}
 	public string GetSoldToBusinessPartnerDescription ()
 	{
-		return getStringValue ((int) 27);
+		return getStringValue (27);
 	}
 	public void SetSoldToBusinessPartnerDescription (string	value)
 	{
-		setStringValue ((int) 27, value);
+		setStringValue (27, value);
 	}
 	public Boolean HasSoldToBusinessPartnerDescription ()
 	{
-		return hasValue ((int) 27);
+		return hasValue (27);
 	}
 
 	public void UnsetSoldToBusinessPartnerDescription()
 	{
-		unsetValue((int) 27); 	 
+		unsetValue(27); 	 
 	}
 	public string GetTravelDistanceInBaseUOMUOM ()
 	{
-		return getStringValue ((int) 28);
+		return getStringValue (28);
 	}
 	public void SetTravelDistanceInBaseUOMUOM (string	value)
 	{
-		setStringValue ((int) 28, value);
+		setStringValue (28, value);
 	}
 	public Boolean HasTravelDistanceInBaseUOMUOM ()
 	{
-		return hasValue ((int) 28);
+		return hasValue (28);
 	}
 
 	public void UnsetTravelDistanceInBaseUOMUOM()
 	{
-		unsetValue((int) 28); 	 
+		unsetValue(28); 	 
 	}
 	/// <summary>
 	/// Declared as decimal with 8 total digits and 2 fraction digits, which allows up to 999999.99,
@@ -771,54 +771,54 @@ public class InstallationCluster_V3: BusinessDataEntity
 	/// </summary>
 	public double GetTravelDistanceInBaseUOMValue ()
 	{
-		return getDoubleValue ((int) 29);
+		return getDoubleValue (29);
 	}
 	public void SetTravelDistanceInBaseUOMValue (double	value)
 	{
-		setDoubleValue ((int) 29, value);
+		setDoubleValue (29, value);
 	}
 	public Boolean HasTravelDistanceInBaseUOMValue ()
 	{
-		return hasValue ((int) 29);
+		return hasValue (29);
 	}
 
 	public void UnsetTravelDistanceInBaseUOMValue()
 	{
-		unsetValue((int) 29); 	 
+		unsetValue(29); 	 
 	}
 	public string GetTravelTimeDuration ()
 	{
-		return getStringValue ((int) 30);
+		return getStringValue (30);
 	}
 	public void SetTravelTimeDuration (string	value)
 	{
-		setStringValue ((int) 30, value);
+		setStringValue (30, value);
 	}
 	public Boolean HasTravelTimeDuration ()
 	{
-		return hasValue ((int) 30);
+		return hasValue (30);
 	}
 
 	public void UnsetTravelTimeDuration()
 	{
-		unsetValue((int) 30); 	 
+		unsetValue(30); 	 
 	}
 	public string GetTypeOfUsage ()
 	{
-		return getStringValue ((int) 31);
+		return getStringValue (31);
 	}
 	public void SetTypeOfUsage (string	value)
 	{
-		setStringValue ((int) 31, value);
+		setStringValue (31, value);
 	}
 	public Boolean HasTypeOfUsage ()
 	{
-		return hasValue ((int) 31);
+		return hasValue (31);
 	}
 
 	public void UnsetTypeOfUsage()
 	{
-		unsetValue((int) 31); 	 
+		unsetValue(31); 	 
 	}
 	/// <summary>
 	/// Declared as decimal with 19 total digits and 4 fraction digits, but carried as a double. A
@@ -827,20 +827,20 @@ public class InstallationCluster_V3: BusinessDataEntity
 	/// </summary>
 	public double GetVisitChargeInVisitChargeCurrencyValue ()
 	{
-		return getDoubleValue ((int) 32);
+		return getDoubleValue (32);
 	}
 	public void SetVisitChargeInVisitChargeCurrencyValue (double	value)
 	{
-		setDoubleValue ((int) 32, value);
+		setDoubleValue (32, value);
 	}
 	public Boolean HasVisitChargeInVisitChargeCurrencyValue ()
 	{
-		return hasValue ((int) 32);
+		return hasValue (32);
 	}
 
 	public void UnsetVisitChargeInVisitChargeCurrencyValue()
 	{
-		unsetValue((int) 32); 	 
+		unsetValue(32); 	 
 	}
 	/// <summary>
 	/// The "Vist" spelling matches the metadata item name and the field constant. The metadata row
@@ -848,37 +848,37 @@ public class InstallationCluster_V3: BusinessDataEntity
 	/// </summary>
 	public string GetVistChargeInVisitChargeCurrencyCurDesc ()
 	{
-		return getStringValue ((int) 33);
+		return getStringValue (33);
 	}
 	public void SetVistChargeInVisitChargeCurrencyCurDesc (string	value)
 	{
-		setStringValue ((int) 33, value);
+		setStringValue (33, value);
 	}
 	public Boolean HasVistChargeInVisitChargeCurrencyCurDesc ()
 	{
-		return hasValue ((int) 33);
+		return hasValue (33);
 	}
 
 	public void UnsetVistChargeInVisitChargeCurrencyCurDesc()
 	{
-		unsetValue((int) 33); 	 
+		unsetValue(33); 	 
 	}
 	public string GetVistChargeInVisitChargeCurrencyCurrency ()
 	{
-		return getStringValue ((int) 34);
+		return getStringValue (34);
 	}
 	public void SetVistChargeInVisitChargeCurrencyCurrency (string	value)
 	{
-		setStringValue ((int) 34, value);
+		setStringValue (34, value);
 	}
 	public Boolean HasVistChargeInVisitChargeCurrencyCurrency ()
 	{
-		return hasValue ((int) 34);
+		return hasValue (34);
 	}
 
 	public void UnsetVistChargeInVisitChargeCurrencyCurrency()
 	{
-		unsetValue((int) 34); 	 
+		unsetValue(34); 	 
 	}
 	
 	/// <summary>
@@ -892,7 +892,7 @@ public class InstallationCluster_V3: BusinessDataEntity
 			case 35:
 				return new InstallationClusterLineIterator();
 			default:
-				return(BdeIterator)null;
+				return null;
 		}
 	}
 	
@@ -926,7 +926,7 @@ public class InstallationCluster_V3: BusinessDataEntity
 		sPrimaryKeys = sPrimaryKeys + sParentName + INSTALLATIONCLUSTERCODE + ";";
 		// The line keys are appended after the cluster code, so the cluster key always comes first
 		// in the list.
-		sPrimaryKeys = sPrimaryKeys + InstallationClusterLine._getPrimaryKeys(((string)s_metaData[0][ITEM_NAME]) + ".");
+		sPrimaryKeys = sPrimaryKeys + InstallationClusterLine._getPrimaryKeys(s_metaData[0][ITEM_NAME] + ".");
 		
 		return sPrimaryKeys;
 	}
