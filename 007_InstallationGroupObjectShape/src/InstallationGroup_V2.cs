@@ -340,7 +340,7 @@ namespace InstallationGroupObjectShape
          // Gives "InstallationGroup_V2.ProblemByInstallationGroup.problemCode;".
          _primaryKeys += ProblemByInstallationGroup._getPrimaryKeys(s_metaData[0][ITEM_NAME] + ".");
          _primaryKeys += SolutionByInstallationGroup._getPrimaryKeys(s_metaData[0][ITEM_NAME] + ".");
-         return _primaryKeys;;
+         return _primaryKeys;
          }
 
     }

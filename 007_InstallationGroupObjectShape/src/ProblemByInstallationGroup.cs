@@ -105,7 +105,7 @@ namespace InstallationGroupObjectShape
            // "InstallationGroup_V2." gives
            // "InstallationGroup_V2.ProblemByInstallationGroup.problemCode;".
            _primaryKeys += sParentName + PROBLEMCODE + ";";
-         return _primaryKeys;;
+         return _primaryKeys;
          }
 
     }

@@ -110,7 +110,7 @@ namespace InstallationGroupObjectShape
            _primaryKeys += sParentName + SOLUTIONCODE + ";";
          // Each key ends in a semicolon, so results from several entities can be joined by plain
          // concatenation.
-         return _primaryKeys;;
+         return _primaryKeys;
          }
 
     }
