@@ -938,8 +938,7 @@ public class Address_v3 : BusinessDataEntity
 	/// </summary>
 	internal static string _getPrimaryKeys(string sParentName)
 	{
-		string text = "";
-		return text + sParentName + ADDRESSCODE + ";";
+		return sParentName + ADDRESSCODE + ";";
 	}
 }
 public class Address_v3Manager : BdeManager
