@@ -79,12 +79,9 @@ public class SkillBySerializedItem : BusinessDataEntity {
 	}
 
 	internal static string _getPrimaryKeys(string sParentName) {
-		string _primaryKeys = "";
 		// The key is the parent prefix followed by the qualified field name and a semicolon, for
 		// example "" gives "SkillBySerializedItem.serializedItemGroup;".
-		_primaryKeys = _primaryKeys + sParentName + SERIALIZEDITEMGROUP + ";";
-
-		return _primaryKeys;
+		return sParentName + SERIALIZEDITEMGROUP + ";";
 	}
 
 	static SkillBySerializedItem() {
