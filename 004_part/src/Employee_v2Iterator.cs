@@ -10,9 +10,9 @@ public class Employee_v2Iterator : BdeIterator
     }
 
     /// <summary>
-    /// Hides the base NextElement so callers get the typed record without casting.
+    /// Returns the typed record so callers need not cast.
     /// </summary>
-    public new Employee_v2 NextElement()
+    public Employee_v2 NextElement()
     {
         return (Employee_v2)_nextElement();
     }

@@ -11,9 +11,9 @@ public class SkillBySerializedItemIterator : BdeIterator
     }
 
     /// <summary>
-    /// Hides the base NextElement so callers get the typed record without casting.
+    /// Returns the typed record so callers need not cast.
     /// </summary>
-    public new SkillBySerializedItem NextElement()
+    public SkillBySerializedItem NextElement()
     {
         return (SkillBySerializedItem)_nextElement();
     }
