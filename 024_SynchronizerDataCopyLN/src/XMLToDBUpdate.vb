@@ -179,7 +179,7 @@ Public Class XMLToDBUpdate
 
     Public Function ProcessRecordNode(ByVal oNode As XmlNode, ByRef oFieldCollection As Collection, ByRef iRowPointer As Integer, Optional ByRef oPK As Collection = Nothing) As Boolean
         Dim oTableData As TABLEDATA
-        Dim aaa As Integer
+        Dim i As Integer
         Dim oChildNode As XmlNode
         Dim oChildNodeList As XmlNodeList
         Dim sField As String = ""
@@ -207,10 +207,10 @@ Public Class XMLToDBUpdate
 
             'to make sure that the last occurance of PK is set in PK variable --- mainly used for merging children
             If Not oPK Is Nothing Then
-                For aaa = 1 To oPK.Count
-                    Dim oData As TABLEDATA = oPK(aaa)
+                For i = 1 To oPK.Count
+                    Dim oData As TABLEDATA = oPK(i)
                     If Not oPKColl.Contains(oData.DBFieldName) Then
-                        oPKColl.Add(oPK(aaa), oData.DBFieldName)
+                        oPKColl.Add(oPK(i), oData.DBFieldName)
                     End If
                 Next
             End If
@@ -979,7 +979,7 @@ End_ConvertBDEDateToDBDate:
         Dim sWhereValues As String = CStr(False)
         Dim sBDEFieldName As String
         Dim sDBFieldName As String
-        Dim aaa As Integer
+        Dim i As Integer
         Dim sStep As String = ""
         Dim sFieldValue As String
         Dim sKey As String
@@ -1003,8 +1003,8 @@ End_ConvertBDEDateToDBDate:
                 oTempColl = g_PKCollection.Item(sKey)
             End If
 
-            For aaa = 1 To oTempColl.Count
-                oTempMappingData = oTempColl.Item(aaa)
+            For i = 1 To oTempColl.Count
+                oTempMappingData = oTempColl.Item(i)
 
                 sBDEFieldName = oTempMappingData.BDEFieldName
                 sDBFieldName = oTempMappingData.DBFieldName
@@ -1302,8 +1302,8 @@ End_ConvertBDEDateToDBDate:
                         oTempTableData.BDEFieldName = oTempMappingData.BDEFieldName
                         oTempTableData.DBFieldName = oTempMappingData.DBFieldName
                         oTempTableData.DBIsPKKey = Field_Type.NONE
-                        Dim oMMM As MAPPINGSCHEMA = g_MappingSchemaColl.Item(oTempMappingData.BDEName & "_" & oTempMappingData.BDEFieldName)
-                        oTempTableData.DBFieldValue = ParseValueByDataType(oTempMappingData.BDEFieldName, oCurrentRecord.FieldValue, oMMM.sDataType, oMMM.oEnum, sData)
+                        Dim oMappingSchema As MAPPINGSCHEMA = g_MappingSchemaColl.Item(oTempMappingData.BDEName & "_" & oTempMappingData.BDEFieldName)
+                        oTempTableData.DBFieldValue = ParseValueByDataType(oTempMappingData.BDEFieldName, oCurrentRecord.FieldValue, oMappingSchema.sDataType, oMappingSchema.oEnum, sData)
                         oTempTableData.DBFieldActualValue = sData
                         oFieldColl.Add(oTempTableData, sFieldCollKey)
                     End If
@@ -1318,7 +1318,7 @@ End_ConvertBDEDateToDBDate:
         Dim oCmd As OdbcCommand
         Dim oTable As Hashtable
         Dim oReader As OdbcDataReader = Nothing
-        Dim sDataBaseName As String = ""
+        Dim sTableName As String = ""
         Dim sStep As String = ""
         Dim bOutput As Boolean = False
         Dim sCompIDs As String
@@ -1345,8 +1345,8 @@ End_ConvertBDEDateToDBDate:
             sStep = sSql
             oReader = oCmd.ExecuteReader
             Do While oReader.Read
-                sDataBaseName = CStr(oReader.Item("tablename"))
-                sDeleteSQL = "DELETE FROM " & sDataBaseName & " WHERE upd_Flag = 1" & sOracleDelimitor & vbCrLf
+                sTableName = CStr(oReader.Item("tablename"))
+                sDeleteSQL = "DELETE FROM " & sTableName & " WHERE upd_Flag = 1" & sOracleDelimitor & vbCrLf
                 sAllQS &= sDeleteSQL
             Loop
 
