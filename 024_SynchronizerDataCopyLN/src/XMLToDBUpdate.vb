@@ -178,10 +178,8 @@ Public Class XMLToDBUpdate
     End Function
 
     Public Function ProcessRecordNode(ByVal oNode As XmlNode, ByRef oFieldCollection As Collection, ByRef iRowPointer As Integer, Optional ByRef oPK As Collection = Nothing) As Boolean
-        Dim oTableData As TABLEDATA
         Dim i As Integer
         Dim oChildNode As XmlNode
-        Dim oChildNodeList As XmlNodeList
         Dim sField As String = ""
         Dim sValue As String = ""
         Dim sDBFieldName As String = ""
@@ -382,13 +380,12 @@ Public Class XMLToDBUpdate
         Dim sTableName As String = ""
         Dim sFieldName As String = ""
         Dim sFieldValue As String = ""
-        Dim i As Integer, j As Integer
+        Dim i As Integer
         Dim oCollectionOfSQLs As New Collection
         Dim sStep As String = ""
         Dim oRecord As TABLEDATA
         Dim iPreviousPTR As Integer
         Dim sSelectSQL As String = ""
-        Dim bIsPKKey As Boolean
 
         Try
             If oFieldsCollection.Count = 0 Then
@@ -560,7 +557,6 @@ End_MakeSQL:
         Dim sDatatype As String
         Dim oSQLCommand As OdbcCommand
         Dim sStep As String = ""
-        Dim oMasterColl As Collection
         Dim oData As MAPPINGSCHEMA
         Dim oReader As OdbcDataReader = Nothing
         Dim sBDEDataType As String
@@ -974,7 +970,6 @@ End_ConvertBDEDateToDBDate:
         Dim oTempColl As Collection
         Dim oTempData As TABLEDATA
         Dim oTempMappingData As MAPPINGSCHEMA
-        Dim oMasterCollection As Collection
         Dim sWhere As String = ""
         Dim sWhereValues As String = CStr(False)
         Dim sBDEFieldName As String
@@ -983,7 +978,6 @@ End_ConvertBDEDateToDBDate:
         Dim sStep As String = ""
         Dim sFieldValue As String
         Dim sKey As String
-        Dim sCoretableBDEName As String
         Dim sDBTableName As String = ""
         Dim sSetColumns As String = ""
         Dim bFound As Boolean = False
@@ -1116,7 +1110,6 @@ End_ConvertBDEDateToDBDate:
         Dim sActionType As String
         Dim oPreviousTableName As String = ""
         Dim sStep As String = ""
-        Dim sUpdateTime As String
         Dim bResult As Boolean = False
 
 
@@ -1321,9 +1314,6 @@ End_ConvertBDEDateToDBDate:
         Dim sTableName As String = ""
         Dim sStep As String = ""
         Dim bOutput As Boolean = False
-        Dim sCompIDs As String
-        Dim aaa As Integer
-        Dim sTempDBName As String
         Dim sSql As String
         Dim sDeleteSQL As String
         Dim sAllQS As String = ""
@@ -1382,7 +1372,6 @@ End_ConvertBDEDateToDBDate:
         Dim sDate As String
         Dim sStep As String = ""
         Dim sDate2 As String
-        Dim sCompany As String
 
         Try
             oCmd = g_Connection.CreateCommand()
