@@ -46,8 +46,7 @@ public class ServiceArea_V2Manager : GalraVio.Adapter.BdeImpl.BdeManager {
      	public ServiceArea_V2 Show(  System.String p_serviceAreaCode) {
 		// The instance carries only the key. The base show call uses it to look up the matching
 		// record and returns that record in its place.
-		ServiceArea_V2  _serviceArea_V2 = new ServiceArea_V2( p_serviceAreaCode);
-		return (ServiceArea_V2)show(_serviceArea_V2);
+		return (ServiceArea_V2)show(new ServiceArea_V2( p_serviceAreaCode));
 	}
 
 
