@@ -1,5 +1,4 @@
 using GalraVio.Adapter.BdeImpl;
-using GalraVio.Adapter.Bde;
 
 namespace GalraVio.Adapter.Bde
 {
