@@ -28,7 +28,7 @@ namespace GalraVio.Adapter.BdeImpl
 			bool bRet;
 			try
 			{
-				bRet = (bool)m_impl.hasMoreElements();
+				bRet = m_impl.hasMoreElements();
 			}
 			catch (global::System.Exception ex)
 			{

@@ -127,7 +127,7 @@ namespace GalraVio.Adapter.BdeImpl
        {
             try{
                 // Widened from the native int, so the full stored value comes back.
-                return (long) m_impl.getTimeOut() ;
+                return m_impl.getTimeOut() ;
             }catch(Exception cppException){
                 BdeException.reThrow(cppException);
                 // Reached only if reThrow returns without throwing. It then gives the caller 0.
@@ -425,8 +425,7 @@ namespace GalraVio.Adapter.BdeImpl
         private void addToUserSession(CPP_UserSession us)
         {
             try {
-                // This cast has no effect, because the parameter already has that type.
-                m_impl.addToUserSession((CPP_UserSession)us);
+                m_impl.addToUserSession(us);
             }catch(Exception cppException){
                 BdeException.reThrow(cppException);
             }   
@@ -595,7 +594,7 @@ namespace GalraVio.Adapter.BdeImpl
                    CPP_Logger.errorMessage("Byte("+s+") parsing error, for meta index "+iMetaIndex);
                    BdeException.reThrow(ex);
             }
-            return (byte)d;
+            return d;
         }
         
         /**
@@ -616,7 +615,7 @@ namespace GalraVio.Adapter.BdeImpl
                    CPP_Logger.errorMessage("Short("+s+") parsing error, for meta index "+iMetaIndex);   
                    BdeException.reThrow(ex);
             }
-            return (short)d;
+            return d;
         }
 
         /**
@@ -638,7 +637,7 @@ namespace GalraVio.Adapter.BdeImpl
                    CPP_Logger.errorMessage("Int("+s+") parsing error, for meta index "+iMetaIndex);   
                    BdeException.reThrow(ex);
             }
-            return (int)d;
+            return d;
         }
 
         /**
@@ -659,7 +658,7 @@ namespace GalraVio.Adapter.BdeImpl
                    CPP_Logger.errorMessage("Long("+s+") parsing error, for meta index "+iMetaIndex);   
                    BdeException.reThrow(ex);
             }
-            return (long)d;
+            return d;
         }
 
         /**
@@ -676,12 +675,12 @@ namespace GalraVio.Adapter.BdeImpl
             try{
                    // The invariant format means "1.5" always reads as 1.5, whatever the machine
                    // culture. The integer getters above do not use it.
-                   d = (double)Convert.ChangeType((Object)s,typeof(double),System.Globalization.NumberFormatInfo.InvariantInfo);
+                   d = (double)Convert.ChangeType(s,typeof(double),System.Globalization.NumberFormatInfo.InvariantInfo);
             }catch(Exception ex){
                    CPP_Logger.errorMessage("Double("+s+") parsing error, for meta index "+iMetaIndex);   
                    BdeException.reThrow(ex);
             }
-            return (double)d;
+            return d;
         }
 
         /**
@@ -698,12 +697,12 @@ namespace GalraVio.Adapter.BdeImpl
             try{
                    // Invariant parsing, as in the double getter. The value is rounded to float
                    // precision.
-                   d = (float)Convert.ChangeType((Object)s,typeof(float),System.Globalization.NumberFormatInfo.InvariantInfo);
+                   d = (float)Convert.ChangeType(s,typeof(float),System.Globalization.NumberFormatInfo.InvariantInfo);
             }catch(Exception ex){
                    CPP_Logger.errorMessage("Float("+s+") parsing error, for meta index "+iMetaIndex);   
                    BdeException.reThrow(ex);
             }
-            return (float)d;
+            return d;
         }
     
         /**
@@ -748,7 +747,7 @@ namespace GalraVio.Adapter.BdeImpl
                    CPP_Logger.errorMessage("BigDecimal("+s+") parsing error, for meta index "+iMetaIndex);   
                    BdeException.reThrow(ex);
             }
-            return (decimal)d;
+            return d;
         }
     
         /**
@@ -771,7 +770,7 @@ namespace GalraVio.Adapter.BdeImpl
                    CPP_Logger.errorMessage("Char("+s+") parsing error, for meta index "+iMetaIndex);   
                    BdeException.reThrow(ex);
             }
-            return (char)d;
+            return d;
         }
         /**
          * Get specific control attribute based on attribute index.<BR>
