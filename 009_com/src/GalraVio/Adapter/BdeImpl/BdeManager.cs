@@ -814,8 +814,7 @@ namespace GalraVio.Adapter.BdeImpl
             // DateTime.Parse uses the current culture, and failures here are neither logged nor
             // translated. .Date drops any time part; for example "2020-01-31T10:00" gives midnight
             // of that day.
-            DateTime d = DateTime.Parse(GetStringSpecificControlAttribute(iMetaIndex)) ;
-            return d.Date ;
+            return DateTime.Parse(GetStringSpecificControlAttribute(iMetaIndex)).Date ;
         }
         
         /**

@@ -248,7 +248,7 @@ namespace GalraVio.Adapter.BdeImpl
     /// column 0.
     /// </summary>
     protected System.String getStringValue(int iMetaIndex)
-    {      System.Exception ex = null;
+    {
       System.String value = null;
       try
       {
@@ -257,8 +257,7 @@ namespace GalraVio.Adapter.BdeImpl
       }
       catch(System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
       }
 
       return value;
@@ -268,8 +267,7 @@ namespace GalraVio.Adapter.BdeImpl
     {
       // Parsed with the current culture; the time part is dropped, so "2001-02-03T10:00:00" yields
       // midnight of that day.
-      System.DateTime dt = System.DateTime.Parse(getStringValue(iMetaIndex));
-			return dt.Date;
+      return System.DateTime.Parse(getStringValue(iMetaIndex)).Date;
 		}
 
     protected System.DateTime getTimeValue(int iMetaIndex)
@@ -344,24 +342,20 @@ namespace GalraVio.Adapter.BdeImpl
 
       System.String path = getMetaData(iMetaIndex, ITEM_NAME);
 
-      System.Exception ex = null;
       try
       {
-        typeInfo = null;
         // Facets start at column 2; i is advanced after each read so the loop ends on the first
         // missing column.
         i = ITEM_FACET_START;
         typeInfo = getMetaData(iMetaIndex, i++);
         if(typeInfo != null)
         {
-          list = null;
           list = new ArrayList();
           while (typeInfo != null)
           {
             list.Add(typeInfo);
             typeInfo = getMetaData(iMetaIndex, i++);
           }
-          facets = new System.Array[list.Count];
           facets = list.ToArray();
           // With facets, only the typed setValue writes the value.
           m_impl.setValue(path, getMetaData(iMetaIndex, ITEM_TYPE), facets, value);
@@ -371,8 +365,7 @@ namespace GalraVio.Adapter.BdeImpl
       }
       catch (System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
       }
     }
 
@@ -398,7 +391,6 @@ namespace GalraVio.Adapter.BdeImpl
 
     protected bool hasValue(int iMetaIndex)
     {
-      System.Exception ex = null;
       bool value = false;
       try
       {
@@ -406,8 +398,7 @@ namespace GalraVio.Adapter.BdeImpl
       }
       catch (System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
         value = false;
       }
       return value;
@@ -415,15 +406,13 @@ namespace GalraVio.Adapter.BdeImpl
 
     protected void unsetValue(int iMetaIndex)
     {
-      System.Exception ex = null;
       try
       {
         m_impl.unSetValue(getMetaData(iMetaIndex, ITEM_NAME));
       }
       catch(System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
       }
     }
 
@@ -434,7 +423,6 @@ namespace GalraVio.Adapter.BdeImpl
     protected BdeIterator listComponents(int iMetaIndex)
     {
       BdeIterator bi;
-      System.Exception ex = null;
       try
       {
         bi = _createComponentIterator(iMetaIndex);
@@ -443,8 +431,7 @@ namespace GalraVio.Adapter.BdeImpl
       }
       catch(System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
       }
       // Only reached if reThrow returned.
       return null;
@@ -452,17 +439,13 @@ namespace GalraVio.Adapter.BdeImpl
 
     protected bool hasComponent(int iMetaIndex)
     {
-      System.Exception ex = null;
-      bool value;
       try
       {
-        value = m_impl.hasComponent(getMetaData(iMetaIndex, ITEM_NAME));
-        return value;
+        return m_impl.hasComponent(getMetaData(iMetaIndex, ITEM_NAME));
       }
       catch(System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
       }
       return false;
     }
@@ -472,17 +455,13 @@ namespace GalraVio.Adapter.BdeImpl
     /// </summary>
     protected void getComponent(int iMetaIndex, BusinessDataEntity newComponent)
     {
-      System.Exception ex = null;
-      CPP_BdeProxy cppber = null;
       try
       {
-        cppber = m_impl.getComponent(getMetaData(iMetaIndex, ITEM_NAME));
-        newComponent.setImpl(cppber);
+        newComponent.setImpl(m_impl.getComponent(getMetaData(iMetaIndex, ITEM_NAME)));
       }
       catch(System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
       }
     }
 
@@ -539,31 +518,25 @@ namespace GalraVio.Adapter.BdeImpl
     /// </summary>
     protected void getComplexValue(int iMetaIndex, BusinessDataEntity complexValue)
     {
-      System.Exception ex = null;
-      CPP_BdeProxy valueProxy = null;
       try
       {
-        valueProxy = m_impl.getComplexValue(getMetaData(iMetaIndex, ITEM_NAME));
-        complexValue.setImpl(valueProxy);
+        complexValue.setImpl(m_impl.getComplexValue(getMetaData(iMetaIndex, ITEM_NAME)));
       }
       catch (System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
       }
     }
 
     protected void setComplexValue(int iMetaIndex, BusinessDataEntity complexValue)
     {
-      System.Exception ex = null;
       try
       {
         m_impl.setComplexValue(getMetaData(iMetaIndex, ITEM_NAME), complexValue.getImpl());
       }
       catch (System.Exception exc)
       {
-        ex = exc;
-        GalraVio.Adapter.Bde.BdeException.reThrow(ex);
+        GalraVio.Adapter.Bde.BdeException.reThrow(exc);
       }
     }
 
