@@ -195,12 +195,9 @@ namespace com.solralio.bdeimpl
 			decimal iValue = 0;
 			try
 			{
-				decimal tempNumber, iVal;
 				// Convert.ToDecimal uses the current culture. Decimal holds only about 28 to 29
 				// digits, so a longer integer text throws OverflowException.
-				tempNumber = System.Convert.ToDecimal(returnValue);
-				iVal=tempNumber;
-				iValue=iVal;
+				iValue = System.Convert.ToDecimal(returnValue);
 
 			}
 			catch (System.Exception ex)
@@ -217,12 +214,9 @@ namespace com.solralio.bdeimpl
 			decimal dValue = 0;
 			try
 			{
-				decimal bfVal,tempNum;
 				// This has the same culture and 28 to 29 digit limit as getBigintegerValue. Here
 				// the text may also contain a fraction.
-				tempNum=System.Convert.ToDecimal(returnValue);
-				bfVal=tempNum;
-				dValue = bfVal;
+				dValue = System.Convert.ToDecimal(returnValue);
 
 			}
 			catch (System.Exception ex)
@@ -280,21 +274,18 @@ namespace com.solralio.bdeimpl
 			// bad date reaches the caller unwrapped.
 			System.DateTime DateObject=DateTime.Parse(returnValue);
 			// Drops the time part, so "2000-01-02 13:00" yields midnight of that day.
-			DateTime x=DateObject.Date;
-			return x;
+			return DateObject.Date;
 		}
 		protected System.DateTime getTimeValue(int iMetaIndex)
 		{
 			System.String returnValue = getStringValue(iMetaIndex);
 			// A time-only text gets today's date filled in by DateTime.Parse.
-			DateTime x=DateTime.Parse(returnValue);
-			return x;
+			return DateTime.Parse(returnValue);
 		}
 		protected System.DateTime getDateTimeValue(int iMetaIndex)
 		{
 			System.String returnValue = getStringValue(iMetaIndex);
-			DateTime x = DateTime.Parse(returnValue);
-			return x;
+			return DateTime.Parse(returnValue);
 		}
 		protected void setBooleanValue(int iMetaIndex, [MarshalAs(UnmanagedType.U1)] bool value)
 		{
@@ -347,16 +338,14 @@ namespace com.solralio.bdeimpl
 				i++;
 				if (facet != null)
 				{
-					System.Collections.ArrayList facetList = null;
-					facetList = new ArrayList();
+					System.Collections.ArrayList facetList = new ArrayList();
 					while (facet != null)
 					{
 						facetList.Add(facet);
 						facet = getMetaData(iMetaIndex, i);
 						i++;
 					}
-					Array facetArray = new String[facetList.Count];
-					facetArray = facetList.ToArray();
+					Array facetArray = facetList.ToArray();
 					// When facets exist, the value is sent together with the type and facets, so
 					// the native side can check them.
 					m_impl.setValue(metaData, getMetaData(iMetaIndex, ITEM_TYPE), facetArray, value);

@@ -46,8 +46,7 @@ namespace com.solralio.bdeimpl
 				// native proxy.
 				CPP_BdeProxy impl = m_impl.nextProxyElement();
 
-				BusinessDataEntity result = null;
-				result = _createBde();
+				BusinessDataEntity result = _createBde();
 				result.setImpl(impl);
 
 				return result;

@@ -349,7 +349,7 @@ namespace com.solralio.bdeimpl
 				// _createBde, so the caller's p_Bde object is left unchanged.
 				CPP_BdeProxy impl = m_impl.executeShow(p_Bde.getImpl());
 	
-				BusinessDataEntity Bde = (BusinessDataEntity) _createBde();				
+				BusinessDataEntity Bde = _createBde();				
 				Bde.setImpl(impl);
                 
 				return Bde;

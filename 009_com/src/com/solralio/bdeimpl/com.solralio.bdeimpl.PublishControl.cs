@@ -19,7 +19,7 @@ namespace com.solralio.bdeimpl
 
 		public virtual bool hasMaxNumberOfObjects()
 		{
-			return hasValue(1) ? true : false;
+			return hasValue(1);
 		}
 
 		public virtual void unsetMaxNumberOfObjects()
@@ -35,7 +35,7 @@ namespace com.solralio.bdeimpl
 
 		public virtual bool hasEventBatchSize()
 		{
-			return hasValue(2) ? true : false;
+			return hasValue(2);
 		}
 
 		public virtual void unsetEventBatchSize()
@@ -50,7 +50,7 @@ namespace com.solralio.bdeimpl
 
 		public virtual bool hasDestination()
 		{
-			return hasValue(4) ? true : false;
+			return hasValue(4);
 		}
 
 		public virtual void unsetDestination()
