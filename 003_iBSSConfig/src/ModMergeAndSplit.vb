@@ -128,10 +128,10 @@ ErrHandler:
     Private Function ExecuteDispatcher() As Boolean
         Dim sDirLdapDispMain As String, sDirLdapDisp As String
         Dim sTemp As String
-        Dim bFoundArr() As DataRow
-        Dim bFound As Object
+        Dim oFoundRows() As DataRow
+        Dim sClientBusComp As Object
         Dim sPublisherBusComp As Object, sConsumerBusComp As Object
-        Dim colCount As Integer
+        Dim iRow As Integer
         Dim OdbcComm As New System.Data.Odbc.OdbcCommand 'Trappable problem at the Object Variable Level
         Dim dTRd As System.Data.DataTableReader
         Dim oDataTable As New System.Data.DataTable
@@ -195,17 +195,17 @@ ErrHandler:
             sConsumerBusComp = Trim(oOdbcDataReader("BCName"))
 
             ' Check if Rows with PublisherBusComp in Table
-            bFoundArr = oDataTable.Select("PublisherBusComp='" & Replace(sPublisherBusComp, "'", "''") & "'")
-            If bFoundArr.Length = 0 Then ' Publisher bus comp not previously added to datatable
+            oFoundRows = oDataTable.Select("PublisherBusComp='" & Replace(sPublisherBusComp, "'", "''") & "'")
+            If oFoundRows.Length = 0 Then ' Publisher bus comp not previously added to datatable
                 oDataRow = oDataTable.NewRow()
                 oDataRow("PublisherBusComp") = sPublisherBusComp
                 oDataRow("ClientBusComp") = sConsumerBusComp
                 oDataTable.Rows.Add(oDataRow)
             Else
-                bFound = bFoundArr(0)("ClientBusComp") 'Client Bus Comp
-                ' Deal with bFound Rows
-                If Array.IndexOf(Split(bFound, ";"), sConsumerBusComp) < 0 Then
-                    bFoundArr(0)("ClientBusComp") = bFound & ";" & sConsumerBusComp
+                sClientBusComp = oFoundRows(0)("ClientBusComp") 'Client Bus Comp
+                ' Deal with the found row
+                If Array.IndexOf(Split(sClientBusComp, ";"), sConsumerBusComp) < 0 Then
+                    oFoundRows(0)("ClientBusComp") = sClientBusComp & ";" & sConsumerBusComp
                 End If
             End If
         Loop
@@ -215,9 +215,9 @@ ErrHandler:
         'Now add this datatable into DataReader
         dTRd = New System.Data.DataTableReader(oDataTable)
         If dTRd.HasRows Then
-            For colCount = 0 To oDataTable.Rows.Count - 1
+            For iRow = 0 To oDataTable.Rows.Count - 1
                 ' Create dispatcher.properties file, so that can be executed.
-                oDataRow = oDataTable.Rows(colCount)
+                oDataRow = oDataTable.Rows(iRow)
                 sPublisherBusComp = oDataRow("PublisherBusComp")
                 sDirLdapDisp = sDirLdapDispMain & "\" & sPublisherBusComp
                 ' Does file already exist?

@@ -14,14 +14,14 @@ Module ShellProcess
 	
 	' data structure to be used with mergeAndsplit screen
 	Public Structure DBInfo
-        Dim enumiProduct As String
-        Dim enumsDBTyp As String
-        Dim enumsDsn As String
-        Dim enumsUser As String
-        Dim enumsPwd As String
-        Dim enumDBName As String
-        Dim enumMachineName As String
-        Dim enumBackEND As String
+        Dim iProduct As String
+        Dim sDBTyp As String
+        Dim sDsn As String
+        Dim sUser As String
+        Dim sPwd As String
+        Dim DBName As String
+        Dim MachineName As String
+        Dim BackEND As String
     End Structure
     Private DBInformation() As DBInfo
 	
@@ -180,13 +180,13 @@ ErrHandler:
 		oConnection = Nothing
 	End Function
 	
-    Public Function UpdateDatabaseWithClientBusComponents(ByRef iFlags As PRODUCT_IDENTIFIER, Optional ByRef iTableID As Short = 0)
+    Public Function UpdateDatabaseWithClientBusComponents(ByRef iProduct As PRODUCT_IDENTIFIER, Optional ByRef iTableID As Short = 0)
         Dim sUpdateDBStmt As String
         Dim sPRODUCTID As String
 
         On Error GoTo ErrHandler
         'First convert product codes to IDs
-        Select Case iFlags
+        Select Case iProduct
             Case 0 ' MobileService
                 sPRODUCTID = "4009"
             Case 1 ' Service Scheduler
@@ -197,7 +197,7 @@ ErrHandler:
 		
 		sUpdateDBStmt = sUpdateDBStmt & " WHERE tableid = " & iTableID & " and productID = N'" & sPRODUCTID & "'"
 		
-		If iFlags = PRODUCT_IDENTIFIER.enumMobileService Then 'Mobile Service DSN
+		If iProduct = PRODUCT_IDENTIFIER.enumMobileService Then 'Mobile Service DSN
 			' Execute Update Statement on ODBC Database
 			Dim OdbcComm As New System.Data.Odbc.OdbcCommand 'Trappable problem at the Object Variable Level
 			OdbcComm = SMSConnection.CreateCommand()

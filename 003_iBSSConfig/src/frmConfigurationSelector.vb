@@ -110,7 +110,7 @@ Err_Renamed:
         Dim lvItm As System.Windows.Forms.ListViewItem
         Dim i As Short
         Dim iProductIndex As Short
-        Dim sString, sChar As String
+        Dim sString, sKey As String
 
         '--clear the listview before we refresh it
         Call LVConfig.Items.Clear()
@@ -154,14 +154,14 @@ Err_Renamed:
                     ' The key is lower-cased but not trimmed, so it must sit right against "=".
                     ' The value is trimmed. "Dsn=Sales " gives key "dsn" and value "Sales", while
                     ' "Dsn =Sales" gives "dsn " and matches no case.
-                    sChar = LCase(VB.Left(sString, i - 1))
+                    sKey = LCase(VB.Left(sString, i - 1))
                     sString = VB.Trim(VB.Right(sString, Len(sString) - i))
 
                     ' Sub-item positions follow the column order in CreateListViewHeader: 1
                     ' Application, 2 DSN, 3 Database, 4 User, 5 OW Bus Component, 6 Log Directory.
                     ' When a position already exists its text is replaced, so a repeated key keeps
                     ' its last value.
-                    Select Case sChar
+                    Select Case sKey
                         Case "satelliteappln"
                             ' Only 1028, 4010 and 4009 set iProductID. Any other value shows an
                             ' empty Application column and leaves iProductID as ReDim left it.
@@ -340,18 +340,18 @@ Err_Renamed:
     End Sub
 
     Private Sub LVConfig_ItemClick(ByVal Item As System.Windows.Forms.ListViewItem)
-        Dim bITemCount As Short
+        Dim iSelectedCount As Short
         Dim iItemCount As Short
 
-        bITemCount = 0
+        iSelectedCount = 0
         For iItemCount = 0 To LVConfig.Items.Count - 1
             If LVConfig.Items(iItemCount).Selected Then
                 LVConfig.Items(iItemCount).Focused = True
-                bITemCount = bITemCount + 1
+                iSelectedCount = iSelectedCount + 1
             End If
         Next
 
-        If bITemCount > 1 Then
+        If iSelectedCount > 1 Then
             Me.tbExecute.Items(0).Enabled = False
             _tbNED_Button2.Enabled = False
             _tbNED_Button3.Enabled = False
@@ -363,13 +363,13 @@ Err_Renamed:
             _tbExecute_Button1.Enabled = True
         End If
 
-        If bITemCount = 2 Then
+        If iSelectedCount = 2 Then
             _tbNED_Button4.Enabled = True
         Else
             _tbNED_Button4.Enabled = False
         End If
 
-        If bITemCount = 1 Then
+        If iSelectedCount = 1 Then
             If LVConfig.FocusedItem.Font.Bold Then
                 bMnSFileSelected = True
             Else
@@ -941,20 +941,20 @@ generice_errhandler:
     ''' and Delete menu items keep the state HandleCoolBar gave them.
     ''' </summary>
     Private Sub LVConfig_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles LVConfig.ItemSelectionChanged
-        Dim bITemCount As Short
+        Dim iSelectedCount As Short
         Dim iItemCount As Short
 
-        bITemCount = 0
+        iSelectedCount = 0
         For iItemCount = 0 To LVConfig.Items.Count - 1
             If LVConfig.Items(iItemCount).Selected Then
                 ' Focus moves through the selected items in index order, so the last selected one
                 ' ends focused and is the one read below.
                 LVConfig.Items(iItemCount).Focused = True
-                bITemCount = bITemCount + 1
+                iSelectedCount = iSelectedCount + 1
             End If
         Next
 
-        If bITemCount > 1 Then
+        If iSelectedCount > 1 Then
             Me.tbExecute.Items(0).Enabled = False
             _tbNED_Button2.Enabled = False
             _tbNED_Button3.Enabled = False
@@ -966,13 +966,13 @@ generice_errhandler:
             _tbExecute_Button1.Enabled = True
         End If
 
-        If bITemCount = 2 Then
+        If iSelectedCount = 2 Then
             _tbNED_Button4.Enabled = True
         Else
             _tbNED_Button4.Enabled = False
         End If
 
-        If bITemCount = 1 Then
+        If iSelectedCount = 1 Then
             ' FillListView sets bold only for files with an [SMS] line.
             If LVConfig.FocusedItem.Font.Bold Then
                 bMnSFileSelected = True

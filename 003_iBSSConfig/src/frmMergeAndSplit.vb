@@ -29,8 +29,8 @@ Friend Class frmMergeAndSplit
         SSInfo = GetDBInfo(sFilesForMnS_SS)
         ' With bCloseConn False the connections stay open as SMSConnection and SSConnection, which
         ' UpdateDatabaseWithClientBusComponents uses with txtPublisherBusComp.
-        DatabaseConnection(PRODUCT_IDENTIFIER.enumMobileService, SMSInfo.enumsDsn, SMSInfo.enumsUser, SMSInfo.enumsPwd, False)
-        DatabaseConnection(PRODUCT_IDENTIFIER.enumServiceScheduler, SSInfo.enumsDsn, SSInfo.enumsUser, SSInfo.enumsPwd, False)
+        DatabaseConnection(PRODUCT_IDENTIFIER.enumMobileService, SMSInfo.sDsn, SMSInfo.sUser, SMSInfo.sPwd, False)
+        DatabaseConnection(PRODUCT_IDENTIFIER.enumServiceScheduler, SSInfo.sDsn, SSInfo.sUser, SSInfo.sPwd, False)
         UpdateDatabaseWithClientBusComponents(PRODUCT_IDENTIFIER.enumMobileService)
         UpdateDatabaseWithClientBusComponents(PRODUCT_IDENTIFIER.enumServiceScheduler)
         SMSConnection.Close()
@@ -48,9 +48,9 @@ Friend Class frmMergeAndSplit
         Dim oArgs As ArgsDetails
         For Each oArgs In argsArray
             If oArgs.sFilename = sFile Then
-                GetDBInfo.enumsDsn = oArgs.sDsn
-                GetDBInfo.enumsUser = oArgs.sUser
-                GetDBInfo.enumsPwd = oArgs.sPwd
+                GetDBInfo.sDsn = oArgs.sDsn
+                GetDBInfo.sUser = oArgs.sUser
+                GetDBInfo.sPwd = oArgs.sPwd
             End If
         Next
     End Function
