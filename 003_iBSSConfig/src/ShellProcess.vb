@@ -187,10 +187,10 @@ ErrHandler:
         On Error GoTo ErrHandler
         'First convert product codes to IDs
         Select Case iProduct
-            Case 0 ' MobileService
-                sPRODUCTID = "4009"
-            Case 1 ' Service Scheduler
-                sPRODUCTID = "1028"
+            Case PRODUCT_IDENTIFIER.enumMobileService ' MobileService
+                sPRODUCTID = ProductID_EServiceRemote
+            Case PRODUCT_IDENTIFIER.enumServiceScheduler ' Service Scheduler
+                sPRODUCTID = ProductID_BSS
         End Select
 		
 		sUpdateDBStmt = "UPDATE S3BCDETAILS SET publisherBC = ?"

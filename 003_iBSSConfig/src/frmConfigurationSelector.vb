@@ -165,21 +165,21 @@ Err_Renamed:
                         Case "satelliteappln"
                             ' Only 1028, 4010 and 4009 set iProductID. Any other value shows an
                             ' empty Application column and leaves iProductID as ReDim left it.
-                            If sString = "1028" Then
+                            If sString = ProductID_BSS Then
                                 If lvItm.SubItems.Count > 1 Then
                                     lvItm.SubItems(1).Text = CStr(ProductName_BSS)
                                 Else
                                     lvItm.SubItems.Insert(1, New System.Windows.Forms.ListViewItem.ListViewSubItem(Nothing, CStr(ProductName_BSS)))
                                 End If
                                 argsArray(iProductIndex).iProductID = CShort(sString)
-                            ElseIf sString = "4010" Then
+                            ElseIf sString = ProductID_EService Then
                                 If lvItm.SubItems.Count > 1 Then
                                     lvItm.SubItems(1).Text = CStr(ProductName_EService)
                                 Else
                                     lvItm.SubItems.Insert(1, New System.Windows.Forms.ListViewItem.ListViewSubItem(Nothing, CStr(ProductName_EService)))
                                 End If
                                 argsArray(iProductIndex).iProductID = CShort(sString)
-                            ElseIf sString = "4009" Then
+                            ElseIf sString = ProductID_EServiceRemote Then
                                 If lvItm.SubItems.Count > 1 Then
                                     lvItm.SubItems(1).Text = CStr(ProductName_EServiceRemote)
                                 Else
@@ -435,26 +435,26 @@ Err_Renamed:
                     If sProduct = "0" Then
                         MsgBox("invalid products for Merge and split")
                         Exit For
-                    ElseIf sProduct = "4010" Then
+                    ElseIf sProduct = ProductID_EService Then
                         MsgBox("invalid products for Merge and split")
                         Exit For
                     Else
-                        If sProduct = "4009" Then
+                        If sProduct = ProductID_EServiceRemote Then
                             sFilesForMnS_SMS = argsArray(iItemCount + 1).sFilename
-                        ElseIf sProduct = "1028" Then
+                        ElseIf sProduct = ProductID_BSS Then
                             sFilesForMnS_SS = argsArray(iItemCount + 1).sFilename
                         End If
                     End If
                 Else
                     ' A second selection is refused if it has the same product as the first or has
                     ' 4010. A pair of 1028 and 4009 passes.
-                    If sProduct = argsArray(iItemCount + 1).iProductID Or argsArray(iItemCount + 1).iProductID = "4010" Then
+                    If sProduct = argsArray(iItemCount + 1).iProductID Or argsArray(iItemCount + 1).iProductID = ProductID_EService Then
                         MsgBox("invalid products for Merge and split")
                         Exit For
                     Else
-                        If argsArray(iItemCount + 1).iProductID = "4009" Then
+                        If argsArray(iItemCount + 1).iProductID = ProductID_EServiceRemote Then
                             sFilesForMnS_SMS = argsArray(iItemCount + 1).sFilename
-                        ElseIf argsArray(iItemCount + 1).iProductID = "1028" Then
+                        ElseIf argsArray(iItemCount + 1).iProductID = ProductID_BSS Then
                             sFilesForMnS_SS = argsArray(iItemCount + 1).sFilename
                         End If
 
@@ -540,7 +540,7 @@ ErrorHandler:
         For iItemcount = 0 To LVConfig.Items.Count - 1
             If LVConfig.Items(iItemcount).Selected Then
                 '--Verify the data to make sure that it is BSS data and then we gather that information to pass on to the batch file
-                If argsArray(iItemcount + 1).iProductID = "4010" Then
+                If argsArray(iItemcount + 1).iProductID = ProductID_EService Then
                     '--skip this... validate for BSS data only not SSA data
                 Else
                     '--Check whether we need the DSN or Connect string
@@ -864,24 +864,24 @@ generice_errhandler:
                 '--get the App we go that of the file with both SS and SMS informatio         
                 If sProduct = "" Or sProduct = "0" Then
                     sProduct = CStr(argsArray(iItemCount).iProductID)
-                    If sProduct = "4010" Then
+                    If sProduct = ProductID_EService Then
                         MsgBox("invalid products for Merge and split")
                         Exit For
                     Else
-                        If sProduct = "4009" Then
+                        If sProduct = ProductID_EServiceRemote Then
                             sFilesForMnS_SMS = argsArray(iItemCount).sFilename
-                        ElseIf sProduct = "1028" Then
+                        ElseIf sProduct = ProductID_BSS Then
                             sFilesForMnS_SS = argsArray(iItemCount).sFilename
                         End If
                     End If
                 Else
-                    If sProduct = argsArray(iItemCount).iProductID Or argsArray(iItemCount).iProductID = "4010" Then
+                    If sProduct = argsArray(iItemCount).iProductID Or argsArray(iItemCount).iProductID = ProductID_EService Then
                         MsgBox("invalid products for Merge and split")
                         Exit For
                     Else
-                        If argsArray(iItemCount).iProductID = "4009" Then
+                        If argsArray(iItemCount).iProductID = ProductID_EServiceRemote Then
                             sFilesForMnS_SMS = argsArray(iItemCount).sFilename
-                        ElseIf argsArray(iItemCount).iProductID = "1028" Then
+                        ElseIf argsArray(iItemCount).iProductID = ProductID_BSS Then
                             sFilesForMnS_SS = argsArray(iItemCount).sFilename
                         End If
 

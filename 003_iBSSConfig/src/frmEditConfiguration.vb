@@ -82,7 +82,7 @@ Friend Class frmEditConfiguration
         ' Dividing KeyData by &H10000 leaves only the modifier bits, where 2 is Control. With key
         ' code 9 the check below means Ctrl+Tab.
         Dim Shift As Short = eventArgs.KeyData \ &H10000
-        If KeyCode = 9 And Shift = 2 Then
+        If KeyCode = Keys.Tab And Shift = 2 Then
             If Me.TSConfig.SelectedIndex = 1 Then
                 Me.TSConfig.SelectedIndex = 2
             Else
@@ -265,13 +265,13 @@ Friend Class frmEditConfiguration
                             ' resets the platform to the first item for every index except 1.
                             ' SaveConfiguration writes this key before ldbp, so the platform line
                             ' is applied afterwards.
-                            If Trim(strValue) = "1028" Then
+                            If Trim(strValue) = ProductID_BSS Then
                                 ComboApplication.SelectedIndex = 1
                                 fraAppSetting.Visible = False
-                            ElseIf Trim(strValue) = "4010" Then
+                            ElseIf Trim(strValue) = ProductID_EService Then
                                 ComboApplication.SelectedIndex = 2
                                 fraAppSetting.Visible = False
-                            ElseIf Trim(strValue) = "4009" Then
+                            ElseIf Trim(strValue) = ProductID_EServiceRemote Then
                                 ComboApplication.SelectedIndex = 3
                                 fraAppSetting.Visible = True
                             Else
@@ -492,11 +492,11 @@ Err:
         ' These codes must match those in ConfigDataChanged and LoadConfiguration, or an unchanged
         ' form is seen as changed.
         If ComboApplication.SelectedIndex = 1 Then
-            PC.SatelliteAppln = "1028"
+            PC.SatelliteAppln = ProductID_BSS
         ElseIf ComboApplication.SelectedIndex = 2 Then
-            PC.SatelliteAppln = "4010"
+            PC.SatelliteAppln = ProductID_EService
         ElseIf ComboApplication.SelectedIndex = 3 Then
-            PC.SatelliteAppln = "4009"
+            PC.SatelliteAppln = ProductID_EServiceRemote
         Else
             PC.SatelliteAppln = ""
         End If
@@ -579,11 +579,11 @@ Err:
         If PC.ldbp <> strValue Then ConfigDataChanged = True
 
         If ComboApplication.SelectedIndex = 1 Then
-            strValue = "1028"
+            strValue = ProductID_BSS
         ElseIf ComboApplication.SelectedIndex = 2 Then
-            strValue = "4010"
+            strValue = ProductID_EService
         ElseIf ComboApplication.SelectedIndex = 3 Then
-            strValue = "4009"
+            strValue = ProductID_EServiceRemote
         Else
             strValue = ""
         End If
