@@ -28,7 +28,7 @@ ErrHandler:
     End Function
 
     Public Function PrepareArgumentsForJavaServer(ByRef sApp As String) As String
-        Dim sDSN As String, sArgumentString As String
+        Dim sDSN As String
         Dim sAppln As String, sUserID As String, sPassWd As String
         Dim sLdbp As String
 
@@ -48,8 +48,7 @@ ErrHandler:
                 sDSN = .GetAttributeValueFromSSS(sApp, "dsn")
             End If
         End With
-        sArgumentString = """" & sAppln & ";" & sDSN & ";" & sUserID & ";" & sPassWd & ";" & sLdbp & """"
-        PrepareArgumentsForJavaServer = sArgumentString
+        PrepareArgumentsForJavaServer = """" & sAppln & ";" & sDSN & ";" & sUserID & ";" & sPassWd & ";" & sLdbp & """"
     End Function
 
     '****************************************************************************************************

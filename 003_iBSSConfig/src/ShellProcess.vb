@@ -113,7 +113,6 @@ Module ShellProcess
 	Public Function ExecuteJavaCommand(ByRef sBusCompType As String, ByRef sConnPointSvr As String, ByRef sConnPointPort As String, ByRef sLdapUID As String, ByRef sLdapPwd As String, ByRef sBusComponentName As String, ByRef sCompany As String) As Boolean
         Dim sCmdLine As String
         Dim sConnPoint As String
-        Dim bSuccess As Boolean
 		
 		sConnPoint = "socket://" & Trim(sConnPointSvr) & ":" & Trim(sConnPointPort)
 		' Construct java command lines
@@ -126,9 +125,7 @@ Module ShellProcess
 		sConnPoint & ";0"""
         ExecuteBatch(sCmdLine, True, 0)
         ' Now detect if there is any faliure and display to user as soon as error occurs
-        bSuccess = ShowErrorIfFaliure(sBusComponentName)
-		
-		ExecuteJavaCommand = bSuccess
+        ExecuteJavaCommand = ShowErrorIfFaliure(sBusComponentName)
 	End Function
 	
 	'  Purpose   : Display error message to user if faliure.log is created

@@ -7,12 +7,9 @@ Friend Class frmAbout
     Inherits System.Windows.Forms.Form
 
     Private Sub frmAbout_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim sPatchLevel As String = ""
-
         lblTitle.Text = APPLICATION_NAME
         lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
         ' With the registry key missing, the box shows no patch level.
-        sPatchLevel = GetPatchLevelFromRegistry()
-        lblPatchLevel.Text = "Patch level " & sPatchLevel
+        lblPatchLevel.Text = "Patch level " & GetPatchLevelFromRegistry()
     End Sub
 End Class

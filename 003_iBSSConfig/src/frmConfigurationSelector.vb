@@ -244,10 +244,10 @@ Err_Renamed:
                         Case "password"
                             ' Only the EncodePWD result is kept. The ODBC connection strings and
                             ' the Java server arguments use this stored form as it is.
-                            argsArray(iProductIndex).sPwd = EncodePWD(CStr(sString))
+                            argsArray(iProductIndex).sPwd = EncodePWD(sString)
 
                         Case "dbmachinename"
-                            argsArray(iProductIndex).sDBmachine = CStr(sString)
+                            argsArray(iProductIndex).sDBmachine = sString
 
                     End Select
 LoopNext:
@@ -310,7 +310,6 @@ LoopNext:
     ''' A cancelled or unchanged edit gives a Nothing label, which the length test rejects.
     ''' </summary>
     Private Sub LVConfig_AfterLabelEdit(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.LabelEditEventArgs) Handles LVConfig.AfterLabelEdit
-        Dim Cancel As Boolean = eventArgs.CancelEdit
         Dim Label As String = eventArgs.Label
 
         On Error GoTo Err_Renamed
@@ -382,8 +381,6 @@ Err_Renamed:
 
     Private Sub LVConfig_ColumnClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ColumnClickEventArgs)
         '--this wud be an interesting bit of code on doing a sort of items on the listview
-        Dim ColumnClicked As System.Windows.Forms.ColumnHeader = LVConfig.Columns.Item(eventArgs.Column)
-
 
         If LVConfig.Sorting = System.Windows.Forms.SortOrder.Ascending Then
             LVConfig.Sorting = System.Windows.Forms.SortOrder.Descending
@@ -721,7 +718,6 @@ ErrorHandler:
     End Sub
 
     Private Sub tbexecute_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _tbExecute_Button1.Click
-        Dim Button As System.Windows.Forms.ToolStripItem = CType(eventSender, System.Windows.Forms.ToolStripItem)
         mnuExecute_Click(mnuExecute, New System.EventArgs())
     End Sub
 

@@ -448,13 +448,10 @@ Err:
         'Each property is written on its own line as property=value
         WritePropertyToFile = True
 
-        Dim propertyAndValue As String
-
         On Error GoTo Err
         ' Each pair is written on one line. The loader splits at the first "=", so an "=" inside
         ' the value survives a round trip.
-        propertyAndValue = strProperty & "=" & strValue
-        ConfigText.WriteLine(propertyAndValue)
+        ConfigText.WriteLine(strProperty & "=" & strValue)
 
         Exit Function
 Err:

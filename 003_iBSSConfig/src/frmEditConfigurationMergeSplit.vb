@@ -79,7 +79,6 @@ LabelHandler:
     End Sub
 	
 	Private Function LoadMergeSplitConfiguration(ByVal sApp As String) As Integer
-		Dim lRet As Integer
 		Dim Temp As String
 		
         ' The platform combo shows the stored ldbp ("2" is the second item) and always has a
@@ -144,9 +143,7 @@ LabelHandler:
         End If
 
         ' True held in an Integer is -1, so this load always returns -1, while the save returns 1.
-        lRet = True
-
-        LoadMergeSplitConfiguration = lRet
+        LoadMergeSplitConfiguration = True
     End Function
 
     ''' <summary>
@@ -176,9 +173,6 @@ LabelHandler:
     End Function
 
     Private Function SaveMergeAndSplitConfiguration(ByVal sApp As String, ByVal iIndex As Short) As Integer
-        Dim lRet As Integer
-        lRet = 0
-
         Select Case sApp
             Case "SMS"
                 SaveAttributeValueToSSS(sApp, "dsn", txtdsn_MS.Text)
@@ -229,9 +223,7 @@ LabelHandler:
         ' written as 1 on every save.
         SaveAttributeValueToSSS(sApp, "autologin", If(ChkSavePass.Checked And ChkAutoLogin.Checked, "1", "0"))
         SaveAttributeValueToSSS(sApp, "mns", "1")
-        lRet = 1
-
-        SaveMergeAndSplitConfiguration = lRet
+        SaveMergeAndSplitConfiguration = 1
     End Function
 
     Private Sub InitalizeSettings()

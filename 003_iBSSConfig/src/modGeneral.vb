@@ -101,13 +101,9 @@ err_handler:
     BuildBSSFileName = strFileName
   End Function
   Public Function isBSSFile(ByRef strFileName As String) As Boolean
-    Dim lenTrim As Integer
-    Dim shortFillVal As String
-
     isBSSFile = False
     If Not Trim(strFileName) = "" Then
-      shortFillVal = Right(Trim(strFileName), 4)
-      If shortFillVal = strConfigFileExtn Then isBSSFile = True
+      If Right(Trim(strFileName), 4) = strConfigFileExtn Then isBSSFile = True
     End If
 
   End Function
@@ -116,9 +112,7 @@ err_handler:
   Private oI18nXMLDom
 
   Public Function GetI18NString(ByVal sLabelID As String) As String
-    Dim retval As String
-    retval = GetI18NString_XML(sLabelID)
-    GetI18NString = retval
+    GetI18NString = GetI18NString_XML(sLabelID)
   End Function
 
   Public Function GetI18NString_XML(ByVal i_sLabelID As String) As String
@@ -216,12 +210,10 @@ ErrHandler:
     MsgBox(modGeneral.GetI18NString("SLBL0356"))
   End Function
   Public Function WritePropertyToFile(ByRef ConfigText As IO.StreamWriter, ByRef strProperty As String, ByRef strValue As String) As Boolean
-    Dim strToWrite As String
     WritePropertyToFile = True
 
     On Error GoTo ErrHandler
-    strToWrite = strProperty & "=" & strValue
-    ConfigText.WriteLine(strToWrite)
+    ConfigText.WriteLine(strProperty & "=" & strValue)
     Exit Function
 
 ErrHandler:
