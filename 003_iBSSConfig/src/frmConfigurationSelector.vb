@@ -72,7 +72,7 @@ Friend Class frmConfigurationSelector
 
         ' The handler covers only the steps from here on, so a failing lookup above is not caught
         ' by it.
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         'Check Existence of log directory, If not exists create it
         strDefaultLogPath = My.Application.Info.DirectoryPath & "\log"
@@ -96,7 +96,7 @@ Friend Class frmConfigurationSelector
 
         Exit Sub
 
-Err_Renamed:
+ErrHandler:
         MsgBox(Str(Err.Number) & " " & Err.Description, MsgBoxStyle.Information)
     End Sub
 
@@ -312,7 +312,7 @@ LoopNext:
     Private Sub LVConfig_AfterLabelEdit(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.LabelEditEventArgs) Handles LVConfig.AfterLabelEdit
         Dim Label As String = eventArgs.Label
 
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         '--make sure that we alter the configuration file name if someone does in-place edit of the LV item label
         If Label <> strConfigFileName And Len(VB.Trim(Label)) <> 0 Then
@@ -333,7 +333,7 @@ LoopNext:
 
         Exit Sub
 
-Err_Renamed:
+ErrHandler:
         eventArgs.CancelEdit = True
         MsgBox(Err.Description)
     End Sub

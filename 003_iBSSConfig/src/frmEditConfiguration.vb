@@ -359,7 +359,7 @@ Friend Class frmEditConfiguration
                         Case "tablequeuetimer"
                             PC.tablequeuetimer = strValue
                         Case "timer"
-                            PC.timer_Renamed = strValue
+                            PC.timer = strValue
                         Case "batchsize"
                             PC.batchSize = strValue
                         Case "delay"
@@ -425,7 +425,7 @@ Err:
         WritePropertyToFile(ConfigText, "logdirectory", PC.logdirectory)
         WritePropertyToFile(ConfigText, "webdirectory", PC.webdirectory)
         WritePropertyToFile(ConfigText, "tablequeuetimer", PC.tablequeuetimer)
-        WritePropertyToFile(ConfigText, "timer", PC.timer_Renamed)
+        WritePropertyToFile(ConfigText, "timer", PC.timer)
         WritePropertyToFile(ConfigText, "gridcols", PC.gridcols)
         WritePropertyToFile(ConfigText, "paneratio", PC.paneratio)
         WritePropertyToFile(ConfigText, "currenttable", PC.currenttable)
@@ -479,7 +479,7 @@ Err:
         PC.paneratio = ""
         PC.screen = ""
         PC.tablequeuetimer = ""
-        PC.timer_Renamed = ""
+        PC.timer = ""
         PC.gridcols = ""
         PC.batchSize = "100"
         PC.Delay = "30"

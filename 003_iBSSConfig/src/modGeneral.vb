@@ -53,7 +53,7 @@ Module modGeneral
     Dim paneratio As String
     Dim screen As String
     Dim tablequeuetimer As String
-    Dim timer_Renamed As String
+    Dim timer As String
     Dim batchSize As String
     Dim Delay As String
     Dim ImplimentationType As String
@@ -190,7 +190,7 @@ ErrorHandler:
     WritePropertyToFile(fsoStream, "logdirectory", PC.logdirectory)
     WritePropertyToFile(fsoStream, "webdirectory", PC.webdirectory)
     WritePropertyToFile(fsoStream, "tablequeuetimer", PC.tablequeuetimer)
-    WritePropertyToFile(fsoStream, "timer", PC.timer_Renamed)
+    WritePropertyToFile(fsoStream, "timer", PC.timer)
     WritePropertyToFile(fsoStream, "gridcols", PC.gridcols)
     WritePropertyToFile(fsoStream, "paneratio", PC.paneratio)
     WritePropertyToFile(fsoStream, "currenttable", PC.currenttable)
@@ -238,7 +238,7 @@ ErrHandler:
     PC.webdirectory = ""
 
     PC.tablequeuetimer = ""
-    PC.timer_Renamed = ""
+    PC.timer = ""
     PC.gridcols = ""
     PC.paneratio = ""
     PC.currenttable = ""
