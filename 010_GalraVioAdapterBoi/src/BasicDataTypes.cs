@@ -83,18 +83,18 @@ internal struct J_com_galdera_b3impl_boi1_AFC_Layout
 {
     // Methods
     [System.Runtime.CompilerServices.SpecialName]
-    public unsafe static void CopyConstruct(J_com_galdera_b3impl_boi1_AFC_Layout* param0,
-        J_com_galdera_b3impl_boi1_AFC_Layout* param1)
+    public unsafe static void CopyConstruct(J_com_galdera_b3impl_boi1_AFC_Layout* target,
+        J_com_galdera_b3impl_boi1_AFC_Layout* source)
     {
-        Module1.st(param0, param1, 1);
+        Module1.st(target, source, 1);
     }
 
     [System.Runtime.CompilerServices.SpecialName]
-    public unsafe static void Destruct(J_com_galdera_b3impl_boi1_AFC_Layout* param0)
+    public unsafe static void Destruct(J_com_galdera_b3impl_boi1_AFC_Layout* value)
     {
         // Offset 108 lies inside the 116-byte layout, so only the trailing 8 bytes are handed to
         // the destruction call.
-        Module1.si((J_com_galdera_b3impl_boi1_AFC_Layout*)(((long)param0) + 108));
+        Module1.si((J_com_galdera_b3impl_boi1_AFC_Layout*)(((long)value) + 108));
     }
 }
 
@@ -110,15 +110,15 @@ internal struct EIBString
 {
     // Methods
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe void CopyConstruct(EIBString* param0, EIBString* param1)
+    public static unsafe void CopyConstruct(EIBString* target, EIBString* source)
     {
-        Module1.rm(param0, param1);
+        Module1.rm(target, source);
     }
 
     [System.Runtime.CompilerServices.SpecialName]
-    public static unsafe void Destruct(EIBString* param0)
+    public static unsafe void Destruct(EIBString* value)
     {
-        Module1.rp(param0);
+        Module1.rp(value);
     }
 }
 
